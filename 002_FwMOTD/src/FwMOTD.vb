@@ -51,9 +51,9 @@ Module FwMOTD
         ' browser changes them.
         blnShowAllChoicesRegardlessOfReligPref = False
 
-        eFWSWSelection = enuPelbeNoSoftwarePackage.enumBlank
-        eMOTDSelection = enuMessageOfTheDaySelection.enumMOTDFamily
-        eSOTDSelection = enuScriptureOfTheDaySelection.enumSOTDBlank
+        eFWSWSelection = enuPelbeNoSoftwarePackage.fwswNone
+        eMOTDSelection = enuMessageOfTheDaySelection.motdFamousQuotes
+        eSOTDSelection = enuScriptureOfTheDaySelection.sotdNotSelected
         blnLDSReligPref = False
         blnCHRReligPref = False
         blnJEWReligPref = False
@@ -235,10 +235,10 @@ Module FwMOTD
         oHrs = New EvteVan.EvteVanRS.EvteVanRS_ObjectHandles
 
         ' All four handle objects share the single oHcs instance created above.
-        oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.eCSBusinessObj).oHcs = oHcs
-        oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.eCSDatabaseObj).oHcs = oHcs
-        oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.eCSReportObj).oHcs = oHcs
-        oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.eCMessageOfTheDay).oHcs = oHcs
+        oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.ohMethods).oHcs = oHcs
+        oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.ohFileMethods).oHcs = oHcs
+        oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.ohPrintingMethods).oHcs = oHcs
+        oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.ohDateMethods).oHcs = oHcs
 
         strFwMOTD_SoftwareProduct = "FAMILY MESSAGE OF THE DAY"
 
@@ -313,10 +313,44 @@ Module FwMOTD
         strFwMOTD_CHM_HelpSpec = strFwMOTD_HelpFolder & Fw_strFolderBackSlash & strFwMOTD_CHM_HelpName
         ' The window object receives the full help path, so the help folder must be settled before
         ' this line.
-        oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.eCSWindowObj).P_strCHMFile = strFwMOTD_CHM_HelpSpec
+        oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.ohHelp).P_strCHMFile = strFwMOTD_CHM_HelpSpec
 
         strFwMOTD_GenlInfoSpec = strFwMOTD_InfoFolder & Fw_strFolderBackSlash & strFwMOTD_GenlInfoName
         strFwMOTD_TrialInfoSpec = strFwMOTD_TrialInfoFolder & Fw_strFolderBackSlash & strFwMOTD_TrialInfoName
+
+    End Sub
+
+    ''' <summary>
+    ''' Reads the values Main carries between browser passes, and those About changes, from
+    ''' strFwMOTD_GenlInfoSpec. The values set before the call are the defaults.
+    ''' </summary>
+    Sub FwFR_Main_RetrieveSettings(oHvb As EvteVan.QuaneNex.QuaneNex_ObjectHandles)
+        Dim oXML As Object = oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.ohXMLStorage)
+
+        eFWSWSelection = oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Selections", "FWSW", CInt(eFWSWSelection))
+        eMOTDSelection = oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Selections", "MOTD", CInt(eMOTDSelection))
+        eSOTDSelection = oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Selections", "SOTD", CInt(eSOTDSelection))
+        blnShowAllChoicesRegardlessOfReligPref = oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Preferences", "ShowAll", blnShowAllChoicesRegardlessOfReligPref)
+        blnLDSReligPref = oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Preferences", "LDS", blnLDSReligPref)
+        blnCHRReligPref = oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Preferences", "CHR", blnCHRReligPref)
+        blnJEWReligPref = oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Preferences", "JEW", blnJEWReligPref)
+        blnFwMOTD_ClassicSplash = oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Splash", "Classic", blnFwMOTD_ClassicSplash)
+        i16FwMOTD_SplashTime = oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Splash", "Time", i16FwMOTD_SplashTime)
+
+    End Sub
+
+    Sub FwFR_Main_StoreSettings(oHvb As EvteVan.QuaneNex.QuaneNex_ObjectHandles)
+        Dim oXML As Object = oHvb.GetObj(EvteVan.QuaneNex.enuObjectHandle.ohXMLStorage)
+
+        oXML.Store(strFwMOTD_GenlInfoSpec, "Selections", "FWSW", CInt(eFWSWSelection))
+        oXML.Store(strFwMOTD_GenlInfoSpec, "Selections", "MOTD", CInt(eMOTDSelection))
+        oXML.Store(strFwMOTD_GenlInfoSpec, "Selections", "SOTD", CInt(eSOTDSelection))
+        oXML.Store(strFwMOTD_GenlInfoSpec, "Preferences", "ShowAll", blnShowAllChoicesRegardlessOfReligPref)
+        oXML.Store(strFwMOTD_GenlInfoSpec, "Preferences", "LDS", blnLDSReligPref)
+        oXML.Store(strFwMOTD_GenlInfoSpec, "Preferences", "CHR", blnCHRReligPref)
+        oXML.Store(strFwMOTD_GenlInfoSpec, "Preferences", "JEW", blnJEWReligPref)
+        oXML.Store(strFwMOTD_GenlInfoSpec, "Splash", "Classic", blnFwMOTD_ClassicSplash)
+        oXML.Store(strFwMOTD_GenlInfoSpec, "Splash", "Time", i16FwMOTD_SplashTime)
 
     End Sub
 
@@ -330,7 +364,7 @@ Module FwMOTD
 
     Function FwMOTD_EvteVanGetBitmapFromRes(strResourceName As String) As Image
 
-        FwMOTD_EvteVanGetBitmapFromRes = oHrs.GetObj(EvteVan.EvteVanRS.enuObjectHandle.eRSBusinessObj).EvteVanGetBitmapFromRes(strResourceName)
+        FwMOTD_EvteVanGetBitmapFromRes = oHrs.GetObj(EvteVan.EvteVanRS.enuObjectHandle.ohMethods).EvteVanGetBitmapFromRes(strResourceName)
 
     End Function
 

@@ -7,7 +7,10 @@ namespace EvteVan.EvteVanCS
         ohObjectHandles = 0,
         ohFileMethods = 1,
         ohDisplayMethods = 2,
-        ohStringMethods = 3
+        ohStringMethods = 3,
+        ohMsg = ohDisplayMethods,
+        ohFS = ohFileMethods,
+        ohMethods = ohFileMethods
     }
     [System.CLSCompliant(true)]
     public class EvteVanCS_ObjectHandles

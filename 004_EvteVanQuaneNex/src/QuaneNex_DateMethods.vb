@@ -94,15 +94,15 @@ Public Class QuaneNex_DateMethods
                 If i16Age <= i16UpperLimit Then
                     blnResult = True
                 Else
-                    oHcs.GetObj(enuObjectHandle.Message_Box).DisplayMessage("Age Cannot Exceed " + i16UpperLimit.ToString + ".", "Warning")
+                    oHcs.GetObj(EvteVanCS.enuObjectHandle.ohDisplayMethods).DisplayMessage("Age Cannot Exceed " + i16UpperLimit.ToString + ".", "Warning")
                 End If
             Else
                 ' Any numeric text of five or more characters gets this warning, whatever its
                 ' value.
-                oHcs.GetObj(enuObjectHandle.Message_Box).DisplayMessage("Age Cannot Exceed " + i16UpperLimit.ToString + ".", "Warning")
+                oHcs.GetObj(EvteVanCS.enuObjectHandle.ohDisplayMethods).DisplayMessage("Age Cannot Exceed " + i16UpperLimit.ToString + ".", "Warning")
             End If
         Else
-            oHcs.GetObj(enuObjectHandle.Message_Box).DisplayMessage("Age Must Be Numeric.", "Warning")
+            oHcs.GetObj(EvteVanCS.enuObjectHandle.ohDisplayMethods).DisplayMessage("Age Must Be Numeric.", "Warning")
         End If
         Return blnResult
     End Function '     Public Function blnAgeFromString(ByVal strAge As String, _

@@ -214,6 +214,37 @@ Public Class QuaneNex_MessageForm
 
     End Sub
 
+    ''' <summary>
+    ''' Prints one page: the title lines, as many message lines as fit above the two footer lines,
+    ''' then the footer with the page number ("more ..." while lines are left).
+    ''' </summary>
+    Private Sub pd_PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
+        Dim strFooterLines() As String = {"override2", "", ""}
+        Dim i16LineCount As Short = 0
+        Dim r16LineHeight As Single = pd_printFont.GetHeight(ev.Graphics)
+        Dim i16LinesPerPage As Short = CShort(Int(ev.MarginBounds.Height / r16LineHeight)) - (strFooterLines.Length - 1)
+        Dim strLine As String
+
+        ' A direct print has no reader from BeginPrint, so its first page starts one.
+        If i16PageBeingPrinted = 1 AndAlso Not mvarP_printPrevMode Then
+            streamToPrint = New StreamReader(New MemoryStream(System.Text.Encoding.ASCII.GetBytes(Me.txtMessage.Text)))
+        End If
+
+        oHvb.GetObj(enuObjectHandle.ohPrintingMethods).P_oPrintFont = pd_printFont
+        oHvb.GetObj(enuObjectHandle.ohPrintingMethods).PrintPageTitle(strTitleLines, i16LineCount, ev, True)
+
+        Do While i16LineCount < i16LinesPerPage AndAlso streamToPrint.Peek() >= 0
+            strLine = streamToPrint.ReadLine()
+            ev.Graphics.DrawString(strLine, pd_printFont, Brushes.Black, ev.MarginBounds.Left, ev.MarginBounds.Top + i16LineCount * r16LineHeight, New StringFormat)
+            i16LineCount = i16LineCount + 1
+        Loop
+        ev.HasMorePages = streamToPrint.Peek() >= 0
+
+        i16LineCount = i16LinesPerPage
+        oHvb.GetObj(enuObjectHandle.ohPrintingMethods).PrintPageFooter(strFooterLines, i16LineCount, ev, i16PageBeingPrinted, ev.HasMorePages)
+        i16PageBeingPrinted = i16PageBeingPrinted + 1
+    End Sub
+
     Private Sub pd_EndPrint(ByVal sender As Object, ByVal ev As PrintEventArgs)
         pd_printFont = Nothing
     End Sub

@@ -292,7 +292,7 @@ Public Class QuaneNex_MessageOfTheDayBrowser
         '*++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         '* ByVal Params: None
         '*++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-        Me.Icon = oHrs.GetObj(EvteVanRS.enuObjectHandle.ohResources).EvteVanGetIconFromRes("Fw_MOTD") 'returns 'Fw_Motd' from imgcollection.Resx
+        Me.Icon = oHrs.GetObj(EvteVanRS.enuObjectHandle.ohMethods).EvteVanGetIconFromRes("Fw_MOTD") 'returns 'Fw_Motd' from imgcollection.Resx
     End Sub
 
     Private Sub frmFwFR_MessageOfTheDayBrowser_LoadToolTips()

@@ -153,7 +153,7 @@ Public Class QuaneNex_MessageOfTheDayOptions
 
     Private Sub frmFwFR_MessageOfTheDayOptions_LoadResources()
         ' oHrs must be set before the form is shown, or Load fails here.
-        Me.Icon = oHrs.GetObj(EvteVanRS.enuObjectHandle.frmvbiconpkgRS).EvteVanGetIconFromRes("Fw_MOTD")
+        Me.Icon = oHrs.GetObj(EvteVanRS.enuObjectHandle.ohMethods).EvteVanGetIconFromRes("Fw_MOTD")
     End Sub
 
     Private Sub frmFwFR_MessageOfTheDayOptions_LoadControls()

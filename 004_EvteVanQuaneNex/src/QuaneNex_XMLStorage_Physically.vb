@@ -120,7 +120,7 @@ Partial Public Class QuaneNex_XMLStorage
         Dim blnDocHasBeenChanged As Boolean = False
         If objFinfo.Exists Then
             Try
-                xmlDoc1.Load(strPath)
+                xmlDoc1.LoadXml(File.ReadAllText(strPath))
 
             Catch objException As XmlException
                 MsgBox(objException.ToString)
@@ -353,7 +353,7 @@ Partial Public Class QuaneNex_XMLStorage
 
         If objFinfo.Exists Then
             Try
-                xmlDoc1.Load(strPath)
+                xmlDoc1.LoadXml(File.ReadAllText(strPath))
 
             Catch objException As XmlException
                 ' An unparsable file is deleted with all its settings, and the function returns

@@ -140,8 +140,8 @@ Public Class clsQuaneNex_MessageOfTheDayFileIO
 
         ' oHcs must be assigned before this call. The folder is created if missing, so the later
         ' open can create the file inside it.
-        If (oHcs.GetObj(EvteVan.EvteVanCS.enuObjectHandle.ohComputer).DirectoryExists(strFolderSpec2) = False) Then
-            oHcs.GetObj(EvteVan.EvteVanCS.enuObjectHandle.ohComputer).CreateDirectory(strFolderSpec2)
+        If (oHcs.GetObj(EvteVan.EvteVanCS.enuObjectHandle.ohFileMethods).DirectoryExists(strFolderSpec2) = False) Then
+            oHcs.GetObj(EvteVan.EvteVanCS.enuObjectHandle.ohFileMethods).CreateDirectory(strFolderSpec2)
         End If
 
         Dim i16MOTD, i16SOTD, i16FSP As Int16

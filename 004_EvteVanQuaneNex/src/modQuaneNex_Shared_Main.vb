@@ -1,4 +1,4 @@
-Module modQuaneNex_Shared_Main
+Public Module modQuaneNex_Shared_Main
 
 #Region "Declarations ..."
 
@@ -162,7 +162,7 @@ Module modQuaneNex_Shared_Main
         Fw_strPelbeNoHELPFolder = ""
         Fw_strPelbeNoMOTDFolder = ""
 
-        Fw_strFolderBackSlash = "\"
+        Fw_strFolderBackSlash = System.IO.Path.DirectorySeparatorChar
         blnIsApplPathDevelopment = False
 
     End Sub
