@@ -1,0 +1,40 @@
+Imports System.IO
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub Start_ShowsTheFamousQuotesMessage_AndExitStoresTheSettings()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "Well begun is half done.", "Second quote")
+                     Dim strShown As String = Nothing
+                     WhenShown(Of QuaneNex_MessageOfTheDayBrowser)(Sub(b)
+                                                                      strShown = b.rtxMessage.Text
+                                                                      b.cmdOk.PerformClick()
+                                                                  End Sub)
+                     Global.FwMOTD.FwMOTD.Main()
+
+                     Assert.Equal("Well begun is half done.", strShown)
+                     Dim oXML As New QuaneNex_XMLStorage
+                     Assert.Equal(CInt(enuMessageOfTheDaySelection.motdFamousQuotes), oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Selections", "MOTD", -1))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Settings_StoredOnExit_AreReadBackOnTheNextStart()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     Global.FwMOTD.FwMOTD.blnFwMOTD_ClassicSplash = False
+                     Global.FwMOTD.FwMOTD.i16FwMOTD_SplashTime = 9
+                     Global.FwMOTD.FwMOTD.FwFR_Main_StoreSettings(New QuaneNex_ObjectHandles)
+                     Global.FwMOTD.FwMOTD.blnFwMOTD_ClassicSplash = True
+                     Global.FwMOTD.FwMOTD.i16FwMOTD_SplashTime = 4
+
+                     Global.FwMOTD.FwMOTD.FwFR_Main_RetrieveSettings(New QuaneNex_ObjectHandles)
+
+                     Assert.False(Global.FwMOTD.FwMOTD.blnFwMOTD_ClassicSplash)
+                     Assert.Equal(9, Global.FwMOTD.FwMOTD.i16FwMOTD_SplashTime)
+                 End Sub)
+    End Sub
+
+End Class
