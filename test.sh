@@ -3,7 +3,7 @@
 # and ends with one line "N passed, N failed".
 set -uo pipefail
 cd "$(dirname "$0")"
-dotnet build FwMOTD.slnx -nologo -v q || exit 1
+dotnet build FwMOTD.slnx -nologo -v q -clp:ErrorsOnly || exit 1
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
 xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
   FwMOTD.Tests/bin/Debug/net48/FwMOTD.Tests.dll -noshadow -parallel none -xml test-results.xml "$@"

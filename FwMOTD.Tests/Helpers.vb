@@ -20,8 +20,9 @@ Module Helpers
                                 End Try
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
         t.Start()
-        t.Join()
+        If Not t.Join(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("The UI did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name & " '" & f.Text & "' " & f.Visible)))
         If err IsNot Nothing Then Throw New Exception(err.ToString, err)
     End Sub
 
@@ -31,6 +32,7 @@ Module Helpers
         AssignGlobals()
         Global.FwMOTD.FwMOTD.AssignMOTDGlobals()
         Global.FwMOTD.FwMOTD.i16FwMOTD_SplashTime = 1
+        Global.FwMOTD.FwMOTD.blnFwMOTD_ClassicSplash = True
     End Sub
 
     ''' <summary>
@@ -61,12 +63,12 @@ Module Helpers
     ''' Runs action once on the first visible form of type T, from the UI thread's idle loop, once
     ''' no splash is left on screen.
     ''' </summary>
-    Public Sub WhenShown(Of T As Form)(action As Action(Of T))
+    Public Sub WhenShown(Of T As Form)(action As Action(Of T), Optional strTypeName As String = Nothing)
         Dim handler As EventHandler = Nothing
         handler = Sub(sender, e)
                       Dim forms = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible)
                       If forms.Any(Function(f) f.Name.Contains("Splash")) Then Return
-                      Dim target = forms.OfType(Of T)().FirstOrDefault()
+                      Dim target = forms.OfType(Of T)().FirstOrDefault(Function(f) strTypeName Is Nothing OrElse f.GetType().Name = strTypeName)
                       If target Is Nothing Then Return
                       RemoveHandler Application.Idle, handler
                       action(target)

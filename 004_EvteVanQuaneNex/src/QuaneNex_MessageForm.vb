@@ -140,8 +140,9 @@ Public Class QuaneNex_MessageForm
                     '
                     'https://stackoverflow.com/questions/7494057/adding-button-and-removing-existing-buttons-from-printpreviewdialog
                     '
-                    Dim ts As ToolStrip = CType(printPreviewDialog1.Controls(1), ToolStrip)
-                    ts.Items(0).Visible = False
+                    ' Mono's dialog has no ToolStrip: its preview control stands at Controls(1).
+                    Dim ts As ToolStrip = TryCast(printPreviewDialog1.Controls(1), ToolStrip)
+                    If ts IsNot Nothing Then ts.Items(0).Visible = False
                     '
                     printPreviewDialog1.ShowDialog()
                     Me.BringToFront()
