@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -6,9 +7,12 @@ Imports System.Threading
 ''' <summary>
 ''' Shared steps for the tests: a UI thread, a fresh working folder (the program keeps its
 ''' C:\PelbeNo files relative to it here), message files written through the program's own file
-''' class, and a hook that acts on a form once it is shown.
+''' class, and hooks that act on forms and message boxes once they are shown.
 ''' </summary>
 Module Helpers
+
+    ''' <summary>What the message and input boxes answered by Answer said, in order.</summary>
+    Public Said As New List(Of String)
 
     Public Sub RunOnSta(action As Action)
         Dim err As Exception = Nothing
@@ -33,6 +37,7 @@ Module Helpers
         Global.FwMOTD.FwMOTD.AssignMOTDGlobals()
         Global.FwMOTD.FwMOTD.i16FwMOTD_SplashTime = 1
         Global.FwMOTD.FwMOTD.blnFwMOTD_ClassicSplash = True
+        Said.Clear()
     End Sub
 
     ''' <summary>
@@ -59,21 +64,90 @@ Module Helpers
         Return io.P_strFileSpec
     End Function
 
+    ''' <summary>Reads a message file back: status and text of each record after the header.</summary>
+    Public Function ReadMotdFile(eMOTD As enuMessageOfTheDaySelection) As List(Of String)
+        Dim io As New clsQuaneNex_MessageOfTheDayFileIO
+        Dim lst As New List(Of String)
+        io.oHcs = New EvteVan.EvteVanCS.EvteVanCS_ObjectHandles
+        io.AssignFileSpec(eMOTD, enuScriptureOfTheDaySelection.sotdNotSelected, enuPelbeNoSoftwarePackage.fwswNone)
+        io.OpenMOTDFile()
+        For r As Long = 2 To io.lngHighMOTDRecord()
+            io.ReadMOTDRecord(r)
+            lst.Add(io.strStatus & ":" & io.strMessageText)
+        Next
+        io.CloseMOTDFile()
+        Return lst
+    End Function
+
     ''' <summary>
-    ''' Runs action once on the first visible form of type T, from the UI thread's idle loop, once
-    ''' no splash is left on screen.
+    ''' Runs action once on the first visible form of type T that fits, from the UI thread's idle
+    ''' loop, once no splash is left on screen.
     ''' </summary>
-    Public Sub WhenShown(Of T As Form)(action As Action(Of T), Optional strTypeName As String = Nothing)
+    Public Sub WhenShown(Of T As Form)(action As Action(Of T), Optional fits As Func(Of T, Boolean) = Nothing)
         Dim handler As EventHandler = Nothing
         handler = Sub(sender, e)
-                      Dim forms = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible)
+                      Dim forms = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
                       If forms.Any(Function(f) f.Name.Contains("Splash")) Then Return
-                      Dim target = forms.OfType(Of T)().FirstOrDefault(Function(f) strTypeName Is Nothing OrElse f.GetType().Name = strTypeName)
+                      Dim target = forms.OfType(Of T)().LastOrDefault(Function(f) fits Is Nothing OrElse fits(f))
                       If target Is Nothing Then Return
                       RemoveHandler Application.Idle, handler
                       action(target)
                   End Sub
         AddHandler Application.Idle, handler
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next message box or input box: types strTyped into an input box, then clicks
+    ''' the button named strButton. What the box said goes to Said.
+    ''' </summary>
+    Public Sub Answer(strButton As String, Optional strTyped As String = Nothing)
+        WhenShown(Of Form)(Sub(f)
+                               Dim fText = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                               Said.Add(If(fText Is Nothing, f.Text, CStr(fText.GetValue(f))))
+                               If strTyped IsNot Nothing Then f.Controls.OfType(Of TextBox)().First().Text = strTyped
+                               f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = strButton).PerformClick()
+                           End Sub, Function(f) f.GetType() Is GetType(Form) OrElse f.GetType().Name = "MessageBoxForm")
+    End Sub
+
+    ''' <summary>Closes the next print dialog with its OK or Cancel.</summary>
+    Public Sub AnswerPrintDialog(blnOk As Boolean)
+        WhenShown(Of Form)(Sub(p)
+                               If blnOk Then CType(p.AcceptButton, Button).PerformClick() Else p.DialogResult = DialogResult.Cancel
+                           End Sub, Function(f) f.GetType().Name = "DialogForm")
+    End Sub
+
+    ''' <summary>
+    ''' Runs the program's Main. Each time it shows the browser, the next pass acts on it; a pass
+    ''' that leaves the browser open, and a showing with no pass left, end with Exit.
+    ''' </summary>
+    Public Sub RunMain(ParamArray passes() As Action(Of QuaneNex_MessageOfTheDayBrowser))
+        Dim i As Integer = 0
+        Dim blnFresh As Boolean = True
+        Dim hooked As New HashSet(Of Form)
+        Dim handler As EventHandler = Nothing
+        handler = Sub(sender, e)
+                      Dim forms = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+                      If forms.Any(Function(f) f.Name.Contains("Splash")) Then Return
+                      Dim b = forms.OfType(Of QuaneNex_MessageOfTheDayBrowser)().FirstOrDefault()
+                      If b Is Nothing OrElse Not b.Enabled OrElse Not blnFresh Then Return
+                      blnFresh = False
+                      If hooked.Add(b) Then AddHandler b.VisibleChanged, Sub() blnFresh = blnFresh OrElse b.Visible
+                      If i < passes.Length Then
+                          i += 1
+                          passes(i - 1)(b)
+                      End If
+                      If b.Visible Then b.cmdOk.PerformClick()
+                  End Sub
+        AddHandler Application.Idle, handler
+        Try
+            Global.FwMOTD.FwMOTD.Main()
+        Finally
+            RemoveHandler Application.Idle, handler
+        End Try
+    End Sub
+
+    Public Sub DoubleClick(c As Control)
+        c.GetType().GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
 End Module

@@ -18,7 +18,7 @@ Public Class PrintTests
                      WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "First quote", "D:Deleted quote", "Third quote", "Fourth quote")
                      Dim strText As String = Nothing
                      Dim i16Pages As Integer = 0
-                     WhenShown(Of QuaneNex_MessageOfTheDayBrowser)(
+                     RunMain(
                          Sub(b)
                              WhenShown(Of QuaneNex_MessageForm)(
                                  Sub(m)
@@ -26,16 +26,14 @@ Public Class PrintTests
                                      WhenShown(Of PrintPreviewDialog)(
                                          Sub(d)
                                              i16Pages = CountPages(d)
-                                             WhenShown(Of Form)(Sub(p) p.DialogResult = DialogResult.Cancel, "DialogForm")
+                                             AnswerPrintDialog(False)
                                              d.Close()
                                          End Sub)
                                      m.cmdPreview.PerformClick()
                                      m.cmdOk.PerformClick()
                                  End Sub)
                              b.cmdPrint.PerformClick()
-                             b.cmdOk.PerformClick()
                          End Sub)
-                     Global.FwMOTD.FwMOTD.Main()
 
                      Assert.Contains("First quote", strText)
                      Assert.Contains("Fourth quote", strText)
@@ -64,7 +62,7 @@ Public Class PrintTests
                      Dim i16Pages As Integer = 0
                      WhenShown(Of PrintPreviewDialog)(Sub(d)
                                                           i16Pages = CountPages(d)
-                                                          WhenShown(Of Form)(Sub(p) p.DialogResult = DialogResult.Cancel, "DialogForm")
+                                                          AnswerPrintDialog(False)
                                                           d.Close()
                                                       End Sub)
                      m.cmdPreview.PerformClick()
@@ -79,7 +77,7 @@ Public Class PrintTests
                      Dim dir As New DirectoryInfo(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"))
                      Dim i16Before As Integer = If(dir.Exists, dir.GetFiles("*.pdf").Length, 0)
                      Dim m = NewMessageForm(100)
-                     WhenShown(Of Form)(Sub(p) CType(p.AcceptButton, Button).PerformClick(), "DialogForm")
+                     AnswerPrintDialog(True)
                      m.cmdPrint.PerformClick()
                      m.Close()
                      Dim dtEnd = Now.AddSeconds(30)

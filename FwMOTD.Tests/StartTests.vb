@@ -8,11 +8,10 @@ Public Class StartTests
                      InNewFolder()
                      WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "Well begun is half done.", "Second quote")
                      Dim strShown As String = Nothing
-                     WhenShown(Of QuaneNex_MessageOfTheDayBrowser)(Sub(b)
-                                                                      strShown = b.rtxMessage.Text
-                                                                      b.cmdOk.PerformClick()
-                                                                  End Sub)
-                     Global.FwMOTD.FwMOTD.Main()
+                     RunMain(Sub(b)
+                                 strShown = b.rtxMessage.Text
+                                 b.cmdOk.PerformClick()
+                             End Sub)
 
                      Assert.Equal("Well begun is half done.", strShown)
                      Dim oXML As New QuaneNex_XMLStorage
