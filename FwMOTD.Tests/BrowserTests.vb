@@ -67,9 +67,82 @@ Public Class BrowserTests
                      RunMain(Sub(b) strShownNext = b.rtxMessage.Text)
 
                      Assert.Equal("Add New Message?", Said.Single())
-                     Assert.Equal({"A:Call mother on Sunday"}, ReadMotdFile(enuMessageOfTheDaySelection.motdMyMessages))
+                     Assert.Equal({"A:1:Call mother on Sunday"}, ReadMotdFile(enuMessageOfTheDaySelection.motdMyMessages))
                      Assert.Equal("Call mother on Sunday", strShownNext)
                      Assert.True(File.Exists("C:\PelbeNo\Fw_MESSAGE_OfTheDay\SafeKeeping\MOTD03.Fw"))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateMode_FromThePassword_AddsInsertsDeletesAndUndeletes()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "A", "B")
+                     Dim strStatusAfterDelete As String = Nothing
+                     RunMain(Sub(b)
+                                 WhenShown(Of QuaneNex_MessageOfTheDayOptions)(Sub(o)
+                                                                                 o.txtPassword.Text = "<update-password>"
+                                                                                 o.cmdOk.PerformClick()
+                                                                             End Sub)
+                                 b.cmdCancel.PerformClick()
+                             End Sub,
+                             Sub(b)
+                                 Assert.True(b.chkInsertInsteadOfAdd.Visible)
+                                 Answer("Yes")
+                                 b.cmdAdd.PerformClick()
+                                 b.cmdFirst.PerformClick()
+                                 b.chkInsertInsteadOfAdd.Checked = True
+                                 Answer("Yes")
+                                 b.cmdAdd.PerformClick()
+                                 b.chkInsertInsteadOfAdd.Checked = False
+                                 b.chkDeleteInsteadOfAdd.Checked = True
+                                 Answer("Yes")
+                                 b.cmdAdd.PerformClick()
+                                 strStatusAfterDelete = b.txtStatus.Text
+                                 b.chkDeleteInsteadOfAdd.Checked = True
+                                 Answer("Yes")
+                                 b.cmdAdd.PerformClick()
+                             End Sub)
+
+                     Assert.Equal({"Add New Message?", "Insert Message?", "Delete Message?", "Delete Message?"}, Said)
+                     Assert.Equal("D", strStatusAfterDelete)
+                     Assert.Equal({"A:1:Msg1 Inserted", "A:2:A", "A:3:B", "A:4:Msg3"}, ReadMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub About_KeepsTheNewSplashTime_TestsTheSplash_AndOpensTheProducts()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "A")
+                     Dim strVersion As String = Nothing
+                     Dim blnSplashShown As Boolean
+                     Dim blnProductsLaidOut As Boolean
+                     RunMain(Sub(b)
+                                 WhenShown(Of frmFwMOTD_About)(
+                                     Sub(a)
+                                         strVersion = a.txtVersion.Text
+                                         a.nudSplashTime.Value = 7
+                                         Global.FwMOTD.FwMOTD.i16FwMOTD_SplashTime = 1
+                                         a.btnTestSplashTime.PerformClick()
+                                         blnSplashShown = Application.OpenForms.OfType(Of frmFwMOTD_SplashClassic)().Any(Function(f) f.Visible)
+                                         WhenShown(Of frmFwMOTD_About)(
+                                             Sub(a2)
+                                                 WhenShown(Of QuaneNex_PelbeNoProducts)(Sub(p)
+                                                                                          blnProductsLaidOut = p.btnFwFSF.Left = p.btnFwFS.Left + p.btnFwFS.Width + 20
+                                                                                          p.Close()
+                                                                                      End Sub)
+                                                 a2.cmdPelbeNo.PerformClick()
+                                                 a2.btnOk.PerformClick()
+                                             End Sub)
+                                     End Sub)
+                                 b.cmdAbout.PerformClick()
+                             End Sub)
+
+                     Assert.Contains("Version: 2017.8.1101, Release Date: 11AUG2017", strVersion)
+                     Assert.True(blnSplashShown)
+                     Assert.True(blnProductsLaidOut)
+                     Assert.Equal(7, New QuaneNex_XMLStorage().Retrieve(strFwMOTD_GenlInfoSpec, "Splash", "Time", 0))
                  End Sub)
     End Sub
 

@@ -37,6 +37,8 @@ Module Helpers
         Global.FwMOTD.FwMOTD.AssignMOTDGlobals()
         Global.FwMOTD.FwMOTD.i16FwMOTD_SplashTime = 1
         Global.FwMOTD.FwMOTD.blnFwMOTD_ClassicSplash = True
+        ' Update mode lives on in Main's module, as it does between passes of one run.
+        GetType(Global.FwMOTD.FwMOTD).GetField("blnCandyRee1", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, False)
         Said.Clear()
     End Sub
 
@@ -64,7 +66,7 @@ Module Helpers
         Return io.P_strFileSpec
     End Function
 
-    ''' <summary>Reads a message file back: status and text of each record after the header.</summary>
+    ''' <summary>Reads a message file back: "status:day:text" of each record after the header.</summary>
     Public Function ReadMotdFile(eMOTD As enuMessageOfTheDaySelection) As List(Of String)
         Dim io As New clsQuaneNex_MessageOfTheDayFileIO
         Dim lst As New List(Of String)
@@ -73,7 +75,7 @@ Module Helpers
         io.OpenMOTDFile()
         For r As Long = 2 To io.lngHighMOTDRecord()
             io.ReadMOTDRecord(r)
-            lst.Add(io.strStatus & ":" & io.strMessageText)
+            lst.Add(io.strStatus & ":" & io.strDay & ":" & io.strMessageText)
         Next
         io.CloseMOTDFile()
         Return lst
