@@ -152,4 +152,20 @@ Module Helpers
         c.GetType().GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Opens the browser on its own, as the options dialog's Browse does, without waiting for it
+    ''' to close.
+    ''' </summary>
+    Public Function ShowBrowser(eMOTD As enuMessageOfTheDaySelection, Optional eSOTD As enuScriptureOfTheDaySelection = enuScriptureOfTheDaySelection.sotdNotSelected, Optional blnUpdateMode As Boolean = False) As QuaneNex_MessageOfTheDayBrowser
+        Dim b As New QuaneNex_MessageOfTheDayBrowser
+        b.oHcs = New EvteVan.EvteVanCS.EvteVanCS_ObjectHandles
+        b.oHrs = New EvteVan.EvteVanRS.EvteVanRS_ObjectHandles
+        b.oHvb = New QuaneNex_ObjectHandles
+        b.eMOTD = eMOTD
+        b.eSOTD = eSOTD
+        b.blnUpdateMode = blnUpdateMode
+        b.Show()
+        Return b
+    End Function
+
 End Module

@@ -1,0 +1,149 @@
+Imports System.IO
+
+''' <summary>The rules the browser's jobs rest on: the file's records, navigation, references, options.</summary>
+Public Class RuleTests
+
+    <Fact>
+    Public Sub MessageFile_FixedRecordsArePaddedCutAndCounted()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     Dim strSpec = WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "Hi", New String("x"c, 2300))
+                     Dim abyt = File.ReadAllBytes(strSpec)
+                     Dim io As New clsQuaneNex_MessageOfTheDayFileIO With {.P_strFileSpec = strSpec}
+
+                     Assert.Equal(9000, abyt.Length)
+                     Assert.Equal("MA  1  ", Text.Encoding.ASCII.GetString(abyt, 3000, 7))
+                     Assert.Equal("Hi  ", Text.Encoding.ASCII.GetString(abyt, 3176, 4))
+                     Assert.Equal(3L, io.lngHighMOTDRecord())
+                     io.OpenMOTDFile()
+                     Assert.True(io.ReadMOTDRecord(3))
+                     Assert.Equal(2224, io.strMessageText.Length)
+                     Assert.False(io.ReadMOTDRecord(0))
+                     io.CloseMOTDFile()
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Browse_DeletedAtEitherEnd_TurnsBackToTheLiveMessage()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "D:A", "B", "D:C")
+                     Dim b = ShowBrowser(enuMessageOfTheDaySelection.motdFamousQuotes)
+                     Dim seen As New List(Of String)
+                     For Each btn In {b.cmdNext, b.cmdNext, b.cmdPrev, b.cmdFirst, b.cmdLast}
+                         btn.PerformClick()
+                         seen.Add(b.rtxMessage.Text)
+                     Next
+                     b.Close()
+                     Assert.Equal({"B", "B", "B", "B", "B"}, seen)
+                 End Sub)
+    End Sub
+
+    ''' <summary>Adds a message in update mode and saves its text, which clears the typing prompt.</summary>
+    Private Shared Sub AddMessage(b As QuaneNex_MessageOfTheDayBrowser)
+        Answer("Yes")
+        b.cmdAdd.PerformClick()
+        b.rtxMessage.Text = "For God so loved the world"
+        b.cmdSave.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Reference_ScriptureAndQuoteForms_AndTheExpandedView()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     Dim b = ShowBrowser(enuMessageOfTheDaySelection.motdScripture, enuScriptureOfTheDaySelection.sotdNewTestament, True)
+                     AddMessage(b)
+                     b.txtMainBookName.Text = "Bible"
+                     b.txtSubBookName.Text = "John"
+                     b.txtStartingChapterNumber.Text = "3"
+                     b.txtStartingVerserNumber.Text = "16"
+                     b.txtEndingVerserNumber.Text = "17"
+                     b.cmdSave.PerformClick()
+                     Dim strScripture = b.txtReference.Text
+                     b.Close()
+
+                     b = ShowBrowser(enuMessageOfTheDaySelection.motdFamousQuotes, blnUpdateMode:=True)
+                     AddMessage(b)
+                     b.txtMainBookAuthorFirstName.Text = "Mark"
+                     b.txtMainBookAuthorLastName.Text = "Twain"
+                     b.txtRefPageNumber.Text = "12"
+                     b.txtDateYear1.Text = "1897"
+                     b.cmdSave.PerformClick()
+                     Dim strQuote = b.txtReference.Text
+                     Dim i16Top = b.rtxMessage.Top
+                     b.chkTest.Checked = True
+                     Dim blnExpanded = b.rtxMessage.Top < i16Top AndAlso Not b.txtMainBookName.Visible
+                     b.chkTest.Checked = False
+                     Dim blnRestored = b.rtxMessage.Top = i16Top AndAlso b.txtMainBookName.Visible
+                     b.Close()
+
+                     Assert.Equal("Bible, John 3:16-17", strScripture)
+                     Assert.Equal("Mark Twain, Page 12, 1897", strQuote)
+                     Assert.True(blnExpanded)
+                     Assert.True(blnRestored)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CloseWithEdits_AsksExitWithoutSaving_AndNoKeepsTheBrowserOpen()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     WriteMotdFile(enuMessageOfTheDaySelection.motdMyMessages, "Mine")
+                     Dim b = ShowBrowser(enuMessageOfTheDaySelection.motdMyMessages)
+                     b.blnStandAloneMode = True
+                     b.rtxMessage.Text = "Changed"
+                     b.DialogResult = DialogResult.Cancel
+                     Answer("No")
+                     b.Close()
+                     Dim blnStillOpen = b.Visible
+                     b.DialogResult = DialogResult.Cancel
+                     Answer("Yes")
+                     b.Close()
+
+                     Assert.Equal({"Exit Without Saving?", "Exit Without Saving?"}, Said)
+                     Assert.True(blnStillOpen)
+                     Assert.Equal({"A:1:Mine"}, ReadMotdFile(enuMessageOfTheDaySelection.motdMyMessages))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Options_ReligiousPreferenceDecidesTheChoices_AndOkValidates()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     Dim o As New QuaneNex_MessageOfTheDayOptions
+                     o.oHrs = New EvteVan.EvteVanRS.EvteVanRS_ObjectHandles
+                     o.eMOTD = enuMessageOfTheDaySelection.motdFamousQuotes
+                     o.P_blnActivateMessageOfTheDayFeature = True
+                     o.Show()
+                     Dim blnScriptureUnderOther = o.radScripture.Visible
+                     o.radCHR.Checked = True
+                     Dim blnScriptureUnderChristian = o.radScripture.Visible
+                     Dim blnProphetsUnderChristian = o.radQuotesFromModernProphets.Visible
+                     o.radLDS.Checked = True
+                     Dim blnProphetsUnderLDS = o.radQuotesFromModernProphets.Visible
+                     o.radScripture.Checked = True
+                     o.radOT.Checked = False
+                     o.DialogResult = DialogResult.OK
+                     Answer("OK")
+                     o.Close()
+                     Dim blnOpenAfterNoScripture = o.Visible
+                     o.radScripture.Checked = False
+                     o.DialogResult = DialogResult.OK
+                     Answer("OK")
+                     o.Close()
+                     Dim blnOpenAfterNoMessage = o.Visible
+                     o.radMyMessage.Checked = True
+                     o.DialogResult = DialogResult.OK
+                     o.Close()
+
+                     Assert.False(blnScriptureUnderOther)
+                     Assert.True(blnScriptureUnderChristian)
+                     Assert.False(blnProphetsUnderChristian)
+                     Assert.True(blnProphetsUnderLDS)
+                     Assert.Equal({"Must Select Scripture", "Must Select Message"}, Said)
+                     Assert.True(blnOpenAfterNoScripture AndAlso blnOpenAfterNoMessage)
+                     Assert.Equal(enuMessageOfTheDaySelection.motdMyMessages, o.eMOTD)
+                 End Sub)
+    End Sub
+
+End Class
