@@ -168,4 +168,18 @@ Module Helpers
         Return b
     End Function
 
+    ''' <summary>The helper registry as a PelbeNo program sets it up: one oHcs handed to the helpers.</summary>
+    Public Function NewHandles() As QuaneNex_ObjectHandles
+        Dim oHvb As New QuaneNex_ObjectHandles
+        Dim oHcs As New EvteVan.EvteVanCS.EvteVanCS_ObjectHandles
+        For Each eHdl In {EvteVan.QuaneNex.enuObjectHandle.ohMethods, EvteVan.QuaneNex.enuObjectHandle.ohFileMethods, EvteVan.QuaneNex.enuObjectHandle.ohPrintingMethods, EvteVan.QuaneNex.enuObjectHandle.ohDateMethods}
+            oHvb.GetObj(eHdl).oHcs = oHcs
+        Next
+        Return oHvb
+    End Function
+
+    Public Sub Click(c As Control)
+        c.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
 End Module

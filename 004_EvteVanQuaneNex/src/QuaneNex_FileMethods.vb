@@ -484,9 +484,9 @@ Public Class QuaneNex_FileMethods
             If strFileSpec.IndexOf("\\") > -1 Then strFileSpec = strFileSpec.Replace("\\", "\")
             blnFilesMatchingExtensionDeleted = True
             If strFilter.Length > 0 Then
-                ' The whole value from GetBaseNameFromPath must equal the filter, ignoring
-                ' case, for the file to be deleted.
-                strFileExtension = UCase(oHcs.GetObj(EvteVanCS.enuObjectHandle.ohFS).GetBaseNameFromPath(strFileSpec))
+                ' The extension with its dot (".txt") must equal the filter, ignoring case, for
+                ' the file to be deleted.
+                strFileExtension = UCase(oHcs.GetObj(EvteVanCS.enuObjectHandle.ohFS).GetExtNameFromPath(strFileSpec))
                 If strFileExtension <> UCase(strFilter) Then
                     blnFilesMatchingExtensionDeleted = False
                 End If

@@ -148,7 +148,7 @@ Public Class QuaneNex_Methods
             blnSuccess = True
 
         Catch ex As Exception
-            Call oHcs.GetObj(enuObjectHandle.ohHelp).FwFR_Error(ex)
+            Call oHcs.GetObj(enuObjectHandle.ohHelp).DisplayError(ex)
 
         End Try
 
@@ -267,7 +267,7 @@ Public Class QuaneNex_Methods
             blnSuccess = True
 
         Catch ex As Exception
-            Call oHcs.GetObj(enuObjectHandle.ohHelp).FwFR_Error(ex)
+            Call oHcs.GetObj(enuObjectHandle.ohHelp).DisplayError(ex)
 
         End Try
 

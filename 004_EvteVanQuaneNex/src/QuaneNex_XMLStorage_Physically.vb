@@ -138,7 +138,7 @@ Partial Public Class QuaneNex_XMLStorage
             If Not xmlBranch Is Nothing Then  'Does the Section exist?
                 Try
                     xmlLeaf = CType( _
-                        xmlBranch.SelectSingleNode("//" & strKey) _
+                        xmlBranch.SelectSingleNode(strKey) _
                         , System.Xml.XmlElement)
                 Catch objException As Xml.XPath.XPathException
                     MsgBox(objException.ToString)
@@ -147,7 +147,7 @@ Partial Public Class QuaneNex_XMLStorage
                     xmlLeaf = xmlDoc1.CreateElement(strKey)
                     xmlLeaf.InnerText = strValue
                     xmlLeaf.SetAttribute("Type", strType)
-                    xmlBranch_1.LastChild.AppendChild(xmlLeaf)
+                    xmlBranch.AppendChild(xmlLeaf)
                     blnDocHasBeenChanged = True
 
 
@@ -386,7 +386,7 @@ Partial Public Class QuaneNex_XMLStorage
             If Not xmlBranch Is Nothing Then ' The Section exists
                 Try
                     xmlLeaf = CType( _
-                        xmlBranch.SelectSingleNode("//" & strKey) _
+                        xmlBranch.SelectSingleNode(strKey) _
                         , System.Xml.XmlElement)
                 Catch objException As Xml.XPath.XPathException
                     MsgBox(objException.ToString)

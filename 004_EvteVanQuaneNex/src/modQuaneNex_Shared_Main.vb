@@ -625,6 +625,7 @@ Public Module modQuaneNex_Shared_Main
         frmInBx.strTitle = strTitle
         frmInBx.strDefaultResponse = strDefaultResponse
         frmInBx.blnNumericRequired = blnNumericRequired
+        frmInBx.blnUpperCaseRequired = blnUpperCaseRequired
         frmInBx.blnUseHelpButton = blnUseHelpButton
         frmInBx.strHelpText = strHelpText
         frmInBx.i16xPos = i16xPos
