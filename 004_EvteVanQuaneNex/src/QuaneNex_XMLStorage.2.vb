@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports EvteVan.EvteVanCS '026
 Imports EvteVan.EvteVanRS '026
 
-Public Class QuaneNex_XMLStorage
+Partial Public Class QuaneNex_XMLStorage
 
 #Region " Public Variables "
     Public blnRestartProgram As Boolean = False
