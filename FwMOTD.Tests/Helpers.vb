@@ -47,10 +47,7 @@ Module Helpers
     ''' written deleted. Returns the file spec.
     ''' </summary>
     Public Function WriteMotdFile(eMOTD As enuMessageOfTheDaySelection, ParamArray strMessages() As String) As String
-        Dim io As New clsQuaneNex_MessageOfTheDayFileIO
-        io.oHcs = New EvteVan.EvteVanCS.EvteVanCS_ObjectHandles
-        io.AssignFileSpec(eMOTD, enuScriptureOfTheDaySelection.sotdNotSelected, enuPelbeNoSoftwarePackage.fwswNone)
-        io.OpenMOTDFile()
+        Dim io = OpenMotdFile(eMOTD)
         io.strRecordType = "I"
         io.strMainBookRefPageNumber = "2"
         io.WriteMOTDRecord(1)
@@ -68,17 +65,30 @@ Module Helpers
 
     ''' <summary>Reads a message file back: "status:day:text" of each record after the header.</summary>
     Public Function ReadMotdFile(eMOTD As enuMessageOfTheDaySelection) As List(Of String)
-        Dim io As New clsQuaneNex_MessageOfTheDayFileIO
+        Dim io = OpenMotdFile(eMOTD)
         Dim lst As New List(Of String)
-        io.oHcs = New EvteVan.EvteVanCS.EvteVanCS_ObjectHandles
-        io.AssignFileSpec(eMOTD, enuScriptureOfTheDaySelection.sotdNotSelected, enuPelbeNoSoftwarePackage.fwswNone)
-        io.OpenMOTDFile()
         For r As Long = 2 To io.lngHighMOTDRecord()
             io.ReadMOTDRecord(r)
             lst.Add(io.strStatus & ":" & io.strDay & ":" & io.strMessageText)
         Next
         io.CloseMOTDFile()
         Return lst
+    End Function
+
+    ''' <summary>Opens the selection's message file through the program's own file class.</summary>
+    Private Function OpenMotdFile(eMOTD As enuMessageOfTheDaySelection) As clsQuaneNex_MessageOfTheDayFileIO
+        Dim io As New clsQuaneNex_MessageOfTheDayFileIO
+        io.oHcs = New EvteVan.EvteVanCS.EvteVanCS_ObjectHandles
+        io.AssignFileSpec(eMOTD, enuScriptureOfTheDaySelection.sotdNotSelected, enuPelbeNoSoftwarePackage.fwswNone)
+        io.OpenMOTDFile()
+        Return io
+    End Function
+
+    ''' <summary>The forms on screen, or none while a splash is still showing.</summary>
+    Private Function VisibleFormsPastSplash() As List(Of Form)
+        Dim forms = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+        If forms.Any(Function(f) f.Name.Contains("Splash")) Then forms.Clear()
+        Return forms
     End Function
 
     ''' <summary>
@@ -88,9 +98,7 @@ Module Helpers
     Public Sub WhenShown(Of T As Form)(action As Action(Of T), Optional fits As Func(Of T, Boolean) = Nothing)
         Dim handler As EventHandler = Nothing
         handler = Sub(sender, e)
-                      Dim forms = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
-                      If forms.Any(Function(f) f.Name.Contains("Splash")) Then Return
-                      Dim target = forms.OfType(Of T)().LastOrDefault(Function(f) fits Is Nothing OrElse fits(f))
+                      Dim target = VisibleFormsPastSplash().OfType(Of T)().LastOrDefault(Function(f) fits Is Nothing OrElse fits(f))
                       If target Is Nothing Then Return
                       RemoveHandler Application.Idle, handler
                       action(target)
@@ -128,9 +136,7 @@ Module Helpers
         Dim hooked As New HashSet(Of Form)
         Dim handler As EventHandler = Nothing
         handler = Sub(sender, e)
-                      Dim forms = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
-                      If forms.Any(Function(f) f.Name.Contains("Splash")) Then Return
-                      Dim b = forms.OfType(Of QuaneNex_MessageOfTheDayBrowser)().FirstOrDefault()
+                      Dim b = VisibleFormsPastSplash().OfType(Of QuaneNex_MessageOfTheDayBrowser)().FirstOrDefault()
                       If b Is Nothing OrElse Not b.Enabled OrElse Not blnFresh Then Return
                       blnFresh = False
                       If hooked.Add(b) Then AddHandler b.VisibleChanged, Sub() blnFresh = blnFresh OrElse b.Visible

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class StartTests
 
     <Fact>
@@ -8,10 +6,7 @@ Public Class StartTests
                      InNewFolder()
                      WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "Well begun is half done.", "Second quote")
                      Dim strShown As String = Nothing
-                     RunMain(Sub(b)
-                                 strShown = b.rtxMessage.Text
-                                 b.cmdOk.PerformClick()
-                             End Sub)
+                     RunMain(Sub(b) strShown = b.rtxMessage.Text)
 
                      Assert.Equal("Well begun is half done.", strShown)
                      Dim oXML As New QuaneNex_XMLStorage
