@@ -52,6 +52,26 @@ Public Class BrowserTests
     End Sub
 
     <Fact>
+    Public Sub WindowClose_AfterAnOptionsPass_EndsTheProgramWithoutSavingTheEdit()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     Dim oXML As New QuaneNex_XMLStorage
+                     oXML.Store(strFwMOTD_GenlInfoSpec, "Selections", "MOTD", CInt(enuMessageOfTheDaySelection.motdMyMessages))
+                     WriteMotdFile(enuMessageOfTheDaySelection.motdMyMessages, "Call mother")
+                     RunMain(Sub(b)
+                                 WhenShown(Of QuaneNex_MessageOfTheDayOptions)(Sub(o) o.cmdOk.PerformClick())
+                                 b.cmdCancel.PerformClick()
+                             End Sub,
+                             Sub(b)
+                                 b.rtxMessage.Text = "Call father"
+                                 b.Close()
+                             End Sub)
+
+                     Assert.Equal({"A:1:Call mother"}, ReadMotdFile(enuMessageOfTheDaySelection.motdMyMessages))
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MyMessages_AddTypeSave_IsKeptShownNextStartAndCopiedToSafeKeeping()
         RunOnSta(Sub()
                      InNewFolder()

@@ -15,6 +15,19 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Start_WithTheNewSplash_ReachesTheBrowserOnceTheSplashHides()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     Global.FwMOTD.FwMOTD.blnFwMOTD_ClassicSplash = False
+                     WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "Well begun is half done.")
+                     Dim strShown As String = Nothing
+                     RunMain(Sub(b) strShown = b.rtxMessage.Text)
+
+                     Assert.Equal("Well begun is half done.", strShown)
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Settings_StoredOnExit_AreReadBackOnTheNextStart()
         RunOnSta(Sub()
                      InNewFolder()

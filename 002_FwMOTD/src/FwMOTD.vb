@@ -178,6 +178,8 @@ Module FwMOTD
 
                 ' ShowDialog throws InvalidOperationException on a form that is already visible.
                 fMOTDBrowser.Visible = False
+                ' Each pass starts with no result, as on a new form.
+                fMOTDBrowser.DialogResult = DialogResult.None
 
                 If fMOTDBrowser.ShowDialog() = DialogResult.OK Then
                     eMOTDSelection = fMOTDBrowser.eMOTD

@@ -97,9 +97,9 @@ Public NotInheritable Class frmFwMOTD_SplashNew
         End If
     End Sub
 
-    Private Sub frmFwMOTD_SplashNew_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' The fade starts only once the form is activated, so frmFwFR_SplashInitialize must run
-        ' before it is shown.
+    Private Sub frmFwMOTD_SplashNew_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.Load
+        ' The fade starts once the form is loaded or activated, so frmFwFR_SplashInitialize must
+        ' run before it is shown.
         Timer1.Enabled = True
         Timer1.Start()
     End Sub
