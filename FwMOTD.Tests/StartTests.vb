@@ -1,9 +1,10 @@
 Public Class StartTests
 
-    <Fact>
-    Public Sub Start_ShowsTheFamousQuotesMessage_AndExitStoresTheSettings()
+    <Theory, InlineData(True), InlineData(False)>
+    Public Sub Start_ShowsTheFamousQuotesMessagePastEitherSplash_AndExitStoresTheSettings(blnClassicSplash As Boolean)
         RunOnSta(Sub()
                      InNewFolder()
+                     Global.FwMOTD.FwMOTD.blnFwMOTD_ClassicSplash = blnClassicSplash
                      WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "Well begun is half done.", "Second quote")
                      Dim strShown As String = Nothing
                      RunMain(Sub(b) strShown = b.rtxMessage.Text)
@@ -11,19 +12,6 @@ Public Class StartTests
                      Assert.Equal("Well begun is half done.", strShown)
                      Dim oXML As New QuaneNex_XMLStorage
                      Assert.Equal(CInt(enuMessageOfTheDaySelection.motdFamousQuotes), oXML.Retrieve(strFwMOTD_GenlInfoSpec, "Selections", "MOTD", -1))
-                 End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Start_WithTheNewSplash_ReachesTheBrowserOnceTheSplashHides()
-        RunOnSta(Sub()
-                     InNewFolder()
-                     Global.FwMOTD.FwMOTD.blnFwMOTD_ClassicSplash = False
-                     WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "Well begun is half done.")
-                     Dim strShown As String = Nothing
-                     RunMain(Sub(b) strShown = b.rtxMessage.Text)
-
-                     Assert.Equal("Well begun is half done.", strShown)
                  End Sub)
     End Sub
 
