@@ -131,7 +131,7 @@ Public Class BrowserTests
     End Sub
 
     <Fact>
-    Public Sub About_KeepsTheNewSplashTime_TestsTheSplash_AndOpensTheProducts()
+    Public Sub About_KeepsTheNewSplashTimeAndStyle_TestsTheSplash_AndOpensTheProducts()
         RunOnSta(Sub()
                      InNewFolder()
                      WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "A")
@@ -153,6 +153,7 @@ Public Class BrowserTests
                                                                                           p.Close()
                                                                                       End Sub)
                                                  a2.cmdPelbeNo.PerformClick()
+                                                 a2.chkUseClassicSplash.Checked = False
                                                  a2.btnOk.PerformClick()
                                              End Sub)
                                      End Sub)
@@ -163,6 +164,7 @@ Public Class BrowserTests
                      Assert.True(blnSplashShown)
                      Assert.True(blnProductsLaidOut)
                      Assert.Equal(7, New QuaneNex_XMLStorage().Retrieve(strFwMOTD_GenlInfoSpec, "Splash", "Time", 0))
+                     Assert.False(New QuaneNex_XMLStorage().Retrieve(strFwMOTD_GenlInfoSpec, "Splash", "Classic", True))
                  End Sub)
     End Sub
 

@@ -55,11 +55,13 @@ Public Class frmFwMOTD_About
     End Sub
 
     ''' <summary>
-    ''' Only an OK close stores the spinner value; any other close keeps the earlier splash time.
+    ''' Only an OK close stores the spinner value and the classic splash choice; any other close
+    ''' keeps the earlier ones.
     ''' </summary>
     Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
         If (Me.DialogResult = Windows.Forms.DialogResult.OK) Then
             i16FwMOTD_SplashTime = nudSplashTime.Value
+            blnFwMOTD_ClassicSplash = chkUseClassicSplash.Checked
         End If
     End Sub
 End Class
