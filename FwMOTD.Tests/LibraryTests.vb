@@ -281,6 +281,7 @@ Public Class LibraryTests
                      Dim oSM As EvteVanCS_StringMethods = oHcs.GetObj(EvteVan.EvteVanCS.enuObjectHandle.ohStringMethods)
                      Assert.Equal("", oSM.StripNullCharsFromString(ChrW(0) & "abc"))
                      Assert.Equal("abc", oSM.StripNullCharsFromString("abc"))
+                     Assert.Equal("abc", oSM.StripNullCharsFromString("abc" & ChrW(0) & ChrW(0)))
                      Assert.Equal("", New EvteVanCS_ClickOnce().getVersion())
                      Assert.False(New EvteVanCS_ProcessAbortStatus().P_blnAbortProcess)
                  End Sub)

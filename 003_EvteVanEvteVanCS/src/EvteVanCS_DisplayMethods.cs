@@ -83,7 +83,7 @@ namespace EvteVan.EvteVanCS
             else
             {
                 eResult = System.Windows.Forms.MessageBox.Show(strMessage, mvarP_strQuestionTitle,
-                    MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1);
+                    MessageBoxButtons.YesNo, blnSuppressIcon ? MessageBoxIcon.None : MessageBoxIcon.Question, MessageBoxDefaultButton.Button1);
             }
             return eResult;
         }

@@ -30,7 +30,7 @@ namespace EvteVan.EvteVanCS
                     return strResult;  // Short circuit return. Causes problems otherwise.
                 }
             }
-            return str;
+            return str.Replace("\0", "");
         }
 
     }
