@@ -173,7 +173,7 @@ Public Class LibraryTests
     Public Sub Dialogs_ChoicesMessageBoxOutputProgressAbortAndLoading()
         RunOnSta(Sub()
                      InNewFolder()
-                     Dim fChoices As New QuaneNex_CustomInputBoxWithChoices With {.strChoice0 = "Red", .strChoice1 = "Green", .strChoice2 = "Blue", .strReturnValue = "Green"}
+                     Dim fChoices As New QuaneNex_CustomInputBoxWithChoices With {.strChoice0 = "Red", .strChoice1 = "", .strChoice2 = "Green", .strChoice3 = "Blue", .strReturnValue = "Green"}
                      fChoices.Show()
                      Assert.Equal(1, fChoices.lbxChoices.SelectedIndex)
                      fChoices.lbxChoices.SelectedIndex = 2

@@ -76,11 +76,11 @@ Public Class QuaneNex_CustomInputBoxWithChoices
     End Sub
 
     Private Sub QuaneNex_CustomInputBoxWithChoices_InitializeControls()
-        If strChoice0.Length > 0 And strReturnValue = strChoice0 Then lbxChoices.SelectedIndex = 0
-        If strChoice1.Length > 0 And strReturnValue = strChoice1 Then lbxChoices.SelectedIndex = 1
-        If strChoice2.Length > 0 And strReturnValue = strChoice2 Then lbxChoices.SelectedIndex = 2
-        If strChoice3.Length > 0 And strReturnValue = strChoice3 Then lbxChoices.SelectedIndex = 3
-        If strChoice4.Length > 0 And strReturnValue = strChoice4 Then lbxChoices.SelectedIndex = 4
+        If strChoice0.Length > 0 And strReturnValue = strChoice0 Then lbxChoices.SelectedIndex = lbxChoices.Items.IndexOf(strChoice0)
+        If strChoice1.Length > 0 And strReturnValue = strChoice1 Then lbxChoices.SelectedIndex = lbxChoices.Items.IndexOf(strChoice1)
+        If strChoice2.Length > 0 And strReturnValue = strChoice2 Then lbxChoices.SelectedIndex = lbxChoices.Items.IndexOf(strChoice2)
+        If strChoice3.Length > 0 And strReturnValue = strChoice3 Then lbxChoices.SelectedIndex = lbxChoices.Items.IndexOf(strChoice3)
+        If strChoice4.Length > 0 And strReturnValue = strChoice4 Then lbxChoices.SelectedIndex = lbxChoices.Items.IndexOf(strChoice4)
     End Sub
 #End Region
 
@@ -89,11 +89,11 @@ Public Class QuaneNex_CustomInputBoxWithChoices
         ' Ignores the change raised while InitializeControls preselects, so only picks made after
         ' Load set strReturnValue.
         If blnInitialLoadComplete Then
-            If lbxChoices.SelectedIndex = 0 Then strReturnValue = strChoice0
-            If lbxChoices.SelectedIndex = 1 Then strReturnValue = strChoice1
-            If lbxChoices.SelectedIndex = 2 Then strReturnValue = strChoice2
-            If lbxChoices.SelectedIndex = 3 Then strReturnValue = strChoice3
-            If lbxChoices.SelectedIndex = 4 Then strReturnValue = strChoice4
+            If strChoice0.Length > 0 And lbxChoices.SelectedIndex = lbxChoices.Items.IndexOf(strChoice0) Then strReturnValue = strChoice0
+            If strChoice1.Length > 0 And lbxChoices.SelectedIndex = lbxChoices.Items.IndexOf(strChoice1) Then strReturnValue = strChoice1
+            If strChoice2.Length > 0 And lbxChoices.SelectedIndex = lbxChoices.Items.IndexOf(strChoice2) Then strReturnValue = strChoice2
+            If strChoice3.Length > 0 And lbxChoices.SelectedIndex = lbxChoices.Items.IndexOf(strChoice3) Then strReturnValue = strChoice3
+            If strChoice4.Length > 0 And lbxChoices.SelectedIndex = lbxChoices.Items.IndexOf(strChoice4) Then strReturnValue = strChoice4
         End If
     End Sub
 
