@@ -24,7 +24,7 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub Browse_DeletedAtEitherEnd_TurnsBackToTheLiveMessage()
+    Public Sub Browse_DeletedAtEitherEnd_TurnsBackToTheLiveMessage_AndAllDeletedStays()
         RunOnSta(Sub()
                      InNewFolder()
                      WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "D:A", "B", "D:C")
@@ -36,6 +36,17 @@ Public Class RuleTests
                      Next
                      b.Close()
                      Assert.Equal({"B", "B", "B", "B", "B"}, seen)
+
+                     ' With every message deleted the searches give up and the position stays.
+                     WriteMotdFile(enuMessageOfTheDaySelection.motdModernDayProphetQuotes, "D:X", "D:Y")
+                     b = ShowBrowser(enuMessageOfTheDaySelection.motdModernDayProphetQuotes)
+                     seen.Clear()
+                     For Each btn In {b.cmdNext, b.cmdFirst, b.cmdLast}
+                         btn.PerformClick()
+                         seen.Add(b.rtxMessage.Text)
+                     Next
+                     b.Close()
+                     Assert.Equal({"D:X", "D:X", "D:X"}, seen)
                  End Sub)
     End Sub
 

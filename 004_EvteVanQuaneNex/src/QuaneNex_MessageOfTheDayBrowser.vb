@@ -2072,14 +2072,16 @@ Public Class QuaneNex_MessageOfTheDayBrowser
 
     ''' <summary>
     ''' Moves lngRcNo (ByRef) forward to the first record whose status is not "D". Past the last
-    ''' record it searches backward instead. In update mode it returns True without reading, so
-    ''' deleted records are shown and can be undeleted.
+    ''' record it searches backward instead, once. In update mode it returns True without reading,
+    ''' so deleted records are shown and can be undeleted. When no live record is found, lngRcNo is
+    ''' left as it came.
     ''' </summary>
-    Private Function FindNextNonDeletedRecord(ByRef lngRcNo As Long) As Boolean
+    Private Function FindNextNonDeletedRecord(ByRef lngRcNo As Long, Optional ByVal blnTurnBack As Boolean = True) As Boolean
         '*++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         '*  Find the next non-deleted Message of the Day Record
         '*++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         Dim blnFound As Boolean = False
+        Dim lngStartRcNo As Long = lngRcNo
 
         If Not blnUpdateMode Then
             Do Until lngRcNo > lngHiMOTDRcNo
@@ -2091,7 +2093,7 @@ Public Class QuaneNex_MessageOfTheDayBrowser
                     If lngRcNo < lngHiMOTDRcNo Then
                         lngRcNo += 1
                     Else
-                        blnFound = FindPrevNonDeletedRecord(lngRcNo)
+                        If blnTurnBack Then blnFound = FindPrevNonDeletedRecord(lngRcNo, False)
                         Exit Do
                     End If
                 End If
@@ -2099,6 +2101,7 @@ Public Class QuaneNex_MessageOfTheDayBrowser
         Else
             blnFound = True
         End If
+        If Not blnFound Then lngRcNo = lngStartRcNo
         Return blnFound
     End Function
 
@@ -2126,13 +2129,14 @@ Public Class QuaneNex_MessageOfTheDayBrowser
 
     ''' <summary>
     ''' This mirrors FindNextNonDeletedRecord. It moves lngRcNo back, never below record 2, and when
-    ''' record 2 is deleted it searches forward instead.
+    ''' record 2 is deleted it searches forward instead, once.
     ''' </summary>
-    Private Function FindPrevNonDeletedRecord(ByRef lngRcNo As Long) As Boolean
+    Private Function FindPrevNonDeletedRecord(ByRef lngRcNo As Long, Optional ByVal blnTurnBack As Boolean = True) As Boolean
         '*++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         '*  Find the previous non-deleted Message of the Day Record
         '*++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         Dim blnFound As Boolean = False
+        Dim lngStartRcNo As Long = lngRcNo
         If Not blnUpdateMode Then
             Do Until lngRcNo < 2
                 oMOTDFileIO.ReadMOTDRecord(lngRcNo)
@@ -2143,7 +2147,7 @@ Public Class QuaneNex_MessageOfTheDayBrowser
                     If lngRcNo > 2 Then
                         lngRcNo -= 1
                     Else
-                        blnFound = FindNextNonDeletedRecord(lngRcNo)
+                        If blnTurnBack Then blnFound = FindNextNonDeletedRecord(lngRcNo, False)
                         Exit Do
                     End If
                 End If
@@ -2151,6 +2155,7 @@ Public Class QuaneNex_MessageOfTheDayBrowser
         Else
             blnFound = True
         End If
+        If Not blnFound Then lngRcNo = lngStartRcNo
         Return blnFound
     End Function
 
