@@ -8,7 +8,7 @@ Imports QNHandle = EvteVan.QuaneNex.enuObjectHandle
 Public Class LibraryTests
 
     <Fact>
-    Public Sub XMLStorage_StoresTypedValues_RetrievesOrStoresDefaults_AndDeletesTheFile()
+    Public Sub XMLStorage_StoresTypedValues_RetrievesOrStoresDefaults_DeletesTheFile_AndRefusesABrokenOne()
         InNewFolder()
         Dim oXML = NewHandles().GetObj(QNHandle.ohXMLStorage)
         Dim strSpec = Path.Combine("Cfg", "PC01")
@@ -19,8 +19,18 @@ Public Class LibraryTests
         Assert.Equal(1.25, oXML.Retrieve(strSpec, "Screen", "Scale", 0.0))
         Assert.Equal("blue", oXML.Retrieve(strSpec, "Screen", "Color", "blue"))
         Assert.Contains("<Color Type=""System.String"">blue</Color>", File.ReadAllText(strSpec & ".XML"))
+        oXML.Store(strSpec, "Screen", "Code", "ab".ToCharArray())
+        Assert.Equal("ab".ToCharArray(), CType(oXML.Retrieve(strSpec, "Screen", "Code", ""), Char()))
         Assert.True(oXML.DeleteFile(strSpec & ".XML"))
         Assert.False(File.Exists(strSpec & ".XML"))
+
+        ' A file that does not parse is reported and left alone.
+        File.WriteAllText(strSpec & ".XML", "<PC01><Screen>")
+        RunOnSta(Sub()
+                     Answer("OK")
+                     Assert.False(oXML.Store(strSpec, "Screen", "Count", 3))
+                 End Sub)
+        Assert.Equal("<PC01><Screen>", File.ReadAllText(strSpec & ".XML"))
     End Sub
 
     <Fact>

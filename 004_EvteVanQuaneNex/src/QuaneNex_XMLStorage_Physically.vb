@@ -123,7 +123,9 @@ Partial Public Class QuaneNex_XMLStorage
                 xmlDoc1.LoadXml(File.ReadAllText(strPath))
 
             Catch objException As XmlException
+                ' A file that does not parse is left as it is and nothing is stored.
                 MsgBox(objException.ToString)
+                Return False
             End Try
             xmlBranch_1 = xmlDoc1.DocumentElement
             Try
@@ -176,7 +178,7 @@ Partial Public Class QuaneNex_XMLStorage
 
         Else ' Create a private settings XML file
             Dim strDir As String = Path.GetDirectoryName(strPath)
-            If Not Directory.Exists(strDir) Then Directory.CreateDirectory(strDir)
+            If strDir.Length > 0 AndAlso Not Directory.Exists(strDir) Then Directory.CreateDirectory(strDir)
             Dim strBase As String = Path.GetFileNameWithoutExtension(strPath)
             ' The root element is named after the file, and an XML name cannot start with a digit:
             ' "1234" becomes "X1234", "7PC" becomes "X7PC", and "My PC" becomes "My_PC".
@@ -294,9 +296,9 @@ Partial Public Class QuaneNex_XMLStorage
                 Case "System.Char[]" ' char is not string > use array->string
                     Dim i As Int16
                     Dim strA() As Char
-                    ReDim strA(Len(strValue))
+                    ReDim strA(Len(strValue) - 1)
                     For i = 1 To Len(strValue)
-                        strA(i) = Mid(strValue, i, 1)
+                        strA(i - 1) = Mid(strValue, i, 1)
                     Next
                     Return strA
 
