@@ -4,7 +4,7 @@ Imports System.IO
 Public Class RuleTests
 
     <Fact>
-    Public Sub MessageFile_FixedRecordsArePaddedCutAndCounted()
+    Public Sub MessageFile_FixedRecordsArePaddedCutAndCounted_AndKeepTheirCharacters()
         RunOnSta(Sub()
                      InNewFolder()
                      Dim strSpec = WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "Hi", New String("x"c, 2300))
@@ -18,8 +18,11 @@ Public Class RuleTests
                      io.OpenMOTDFile()
                      Assert.True(io.ReadMOTDRecord(3))
                      Assert.Equal(2224, io.strMessageText.Length)
+                     Assert.False(io.ReadMOTDRecord(4))
                      Assert.False(io.ReadMOTDRecord(0))
                      io.CloseMOTDFile()
+                     WriteMotdFile(enuMessageOfTheDaySelection.motdMyMessages, "It’s — café")
+                     Assert.Equal({"A:1:It’s — café"}, ReadMotdFile(enuMessageOfTheDaySelection.motdMyMessages))
                  End Sub)
     End Sub
 

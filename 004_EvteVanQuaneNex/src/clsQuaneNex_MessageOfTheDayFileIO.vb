@@ -225,7 +225,8 @@ Public Class clsQuaneNex_MessageOfTheDayFileIO
                 ' Record 3 starts at byte 6000.
                 lngRcSeekPos = (3000 * (lngRcNo - 1))
                 oReader.BaseStream.Seek(lngRcSeekPos, IO.SeekOrigin.Begin)
-                oReader.Read(abytRecord, 0, 3000) ' Put record into the byte array
+                ' A record past the end of the file reads no bytes and returns False.
+                If oReader.Read(abytRecord, 0, 3000) = 0 Then Return False ' Put record into the byte array
                 ' Offsets are inclusive start and end bytes. They must stay identical to the ones
                 ' in WriteMOTDRecord.
                 strRecordType = BytesToString(abytRecord, 0, 0)  ' "R"
@@ -404,7 +405,7 @@ Public Class clsQuaneNex_MessageOfTheDayFileIO
     End Function
 
     ''' <summary>
-    ''' Each byte becomes one character by its code. Trim removes the space padding written by
+    ''' Each byte becomes the character that Asc gave that code when it was written. Trim removes the space padding written by
     ''' StringToBytes, so leading and trailing spaces in a stored value are not preserved.
     ''' </summary>
     Private Function BytesToString(ByVal abyt() As Byte, ByVal i16StartPos As Short, ByVal i16EndPos As Short) As String
@@ -412,7 +413,7 @@ Public Class clsQuaneNex_MessageOfTheDayFileIO
         strValue = ""
         For i16 As Short = i16StartPos To i16EndPos
 
-            strValue += ChrW(abytRecord(i16))
+            strValue += Chr(abytRecord(i16))
 
         Next i16
 
