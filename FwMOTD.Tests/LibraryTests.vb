@@ -210,8 +210,10 @@ Public Class LibraryTests
                      Assert.True(fOut.txtQuaneNex_OutputForm.Lines.Length <= 20)
                      fOut.Close()
                      Dim dtStart = Now
+                     Dim tsCpu = Process.GetCurrentProcess().TotalProcessorTime
                      Assert.False(DisplayMessageUsingOutputForm(New Form, "Done", {"Saved", "All files"}, 1S))
                      Assert.True(Now >= dtStart.AddSeconds(1))
+                     Assert.True((Process.GetCurrentProcess().TotalProcessorTime - tsCpu).TotalSeconds < 0.5, "The pause keeps the processor busy")
 
                      Dim fBar As New QuaneNex_ProgressBar With {.P_i32Maximum = 5}
                      fBar.Show()

@@ -351,9 +351,11 @@ Public Module modQuaneNex_Shared_Main
             dtStart = Now
             dtNow = dtStart
             dtEnd = dtStart.AddSeconds(i16Seconds)
-            ' This loop keeps the calling thread busy until the end time is reached; nothing else
-            ' runs on that thread meanwhile.
+            ' The calling thread waits in short sleeps until the end time, pumping messages so the
+            ' form stays painted.
             Do While dtNow < dtEnd
+                Threading.Thread.Sleep(50)
+                Application.DoEvents()
                 dtNow = Now
             Loop
 
