@@ -53,6 +53,24 @@ Public Class RuleTests
                  End Sub)
     End Sub
 
+    <Fact>
+    Public Sub OptionsBrowse_SelectionWithoutAFile_SaysSoAndClosesWithoutWriting()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     Dim o As New QuaneNex_MessageOfTheDayOptions With {.oHcs = New EvteVan.EvteVanCS.EvteVanCS_ObjectHandles, .oHrs = New EvteVan.EvteVanRS.EvteVanRS_ObjectHandles, .oHvb = New QuaneNex_ObjectHandles}
+                     o.eMOTD = enuMessageOfTheDaySelection.motdFamousQuotes
+                     o.P_blnActivateMessageOfTheDayFeature = True
+                     o.Show()
+                     o.radSoftwareTip.Checked = True
+                     Answer("OK")
+                     o.cmdBrowse.PerformClick()
+
+                     Assert.Equal({"MOTD Selection '" & CInt(enuMessageOfTheDaySelection.motdSoftwareTip) & "' Not Found"}, Said)
+                     Assert.False(o.radSoftwareTip.Enabled)
+                     o.Close()
+                 End Sub)
+    End Sub
+
     ''' <summary>Adds a message in update mode and saves its text, which clears the typing prompt.</summary>
     Private Shared Sub AddMessage(b As QuaneNex_MessageOfTheDayBrowser)
         Answer("Yes")

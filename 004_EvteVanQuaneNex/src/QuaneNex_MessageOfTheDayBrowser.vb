@@ -277,6 +277,8 @@ Public Class QuaneNex_MessageOfTheDayBrowser
         Else
             MsgBox("MOTD Selection '" & eMOTD & "' Not Found")
             blnMOTDNotFound = True
+            ' Nothing was opened, so OnClosing must not save or write the header.
+            blnStartupProblems = True
             Me.Close()
         End If
 
