@@ -164,6 +164,10 @@ Public Class RuleTests
                      Answer("OK")
                      o.Close()
                      Dim blnOpenAfterNoMessage = o.Visible
+                     o.radCHR.Checked = True
+                     o.radScripture.Checked = True
+                     o.radOth.Checked = True
+                     Dim blnHiddenTipChosen = o.radSoftwareTip.Checked
                      o.radMyMessage.Checked = True
                      o.DialogResult = DialogResult.OK
                      o.Close()
@@ -174,6 +178,7 @@ Public Class RuleTests
                      Assert.True(blnProphetsUnderLDS)
                      Assert.Equal({"Must Select Scripture", "Must Select Message"}, Said)
                      Assert.True(blnOpenAfterNoScripture AndAlso blnOpenAfterNoMessage)
+                     Assert.False(blnHiddenTipChosen)
                      Assert.Equal(enuMessageOfTheDaySelection.motdMyMessages, o.eMOTD)
                  End Sub)
     End Sub

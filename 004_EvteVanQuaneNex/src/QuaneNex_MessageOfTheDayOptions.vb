@@ -577,11 +577,11 @@ Public Class QuaneNex_MessageOfTheDayOptions
                 mvarP_blnJEWReligPref = False
                 mvarP_blnLDSReligPref = False
                 ' Scripture is not offered under Other, so the choice falls back to the software
-                ' tip.
+                ' tip, or to no choice when there is no software package to offer it.
                 If radScripture.Checked Then
                     If chkShowAllChoicesRegardless.Checked = False Then
                         radScripture.Checked = False
-                        radSoftwareTip.Checked = True
+                        If eFWSW <> enuPelbeNoSoftwarePackage.fwswNone Then radSoftwareTip.Checked = True
                     End If
                 End If
                 Call frmFwFR_MessageOfTheDayOptions_EnableControls()
