@@ -267,6 +267,10 @@ Public Class LibraryTests
                      ShellToFwXXX(NewHandles(), "Family Savings Forecaster", "FwFSF")
                      Assert.StartsWith("You must first install Family Savings Forecaster.", Said(0))
                      Assert.Equal("You must first install FwFSF by running FwFSFSetup.msi which is located in the C:\PelbeNo\Fw_DOWNLOADS folder.", Said(1))
+                     Answer("Yes")
+                     Answer("OK")
+                     ShellToFwXXX(NewHandles(), "Family Savings Forecaster", "FwFSF")
+                     Assert.Equal({Said(1)}, Said.Skip(3))
                  End Sub)
     End Sub
 

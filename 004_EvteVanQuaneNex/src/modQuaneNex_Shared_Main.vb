@@ -587,18 +587,22 @@ Public Module modQuaneNex_Shared_Main
         End If
 
         If dlgResult = DialogResult.Yes Then
-            Dim myProcess As Process = Process.Start("C:\PelbeNo\Fw_DOWNLOADS\" & strMSI)
-            Dim processId As Integer = myProcess.Id
-            ' This blocks the caller until the installer process exits.
-            myProcess.WaitForExit()
-            Dim ExitCode As Integer = -1
-            If myProcess.HasExited Then
-                ExitCode = myProcess.ExitCode
-            End If
-            Console.WriteLine("Process with ID " & processId & " terminated with exit code " & ExitCode)
-            ' The result is True whenever the user answered Yes, whatever the installer's exit
-            ' code.
-            blnInstallLaunched = True
+            Try
+                Using myProcess As Process = Process.Start("C:\PelbeNo\Fw_DOWNLOADS\" & strMSI)
+                    Dim processId As Integer = myProcess.Id
+                    ' This blocks the caller until the installer process exits.
+                    myProcess.WaitForExit()
+                    Dim ExitCode As Integer = -1
+                    If myProcess.HasExited Then
+                        ExitCode = myProcess.ExitCode
+                    End If
+                    Console.WriteLine("Process with ID " & processId & " terminated with exit code " & ExitCode)
+                End Using
+                ' The result is True whenever the installer started, whatever its exit code.
+                blnInstallLaunched = True
+            Catch ex As System.ComponentModel.Win32Exception
+                ' No installer could be started: False, so the caller says where to find it.
+            End Try
         End If
 
         Return blnInstallLaunched
