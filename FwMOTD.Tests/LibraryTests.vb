@@ -198,7 +198,10 @@ Public Class LibraryTests
                      Assert.Equal(2, fBox.intMsgResp)
                      Dim fTimed As New QuaneNex_CustomMessageBox
                      fTimed.InitializeVars("Gone soon.", Secs:=1, UseTimer:=True)
+                     Dim blnPaintedWhileWaiting As Boolean = False
+                     AddHandler fTimed.Paint, Sub() blnPaintedWhileWaiting = True
                      fTimed.Show()
+                     Assert.True(blnPaintedWhileWaiting)
                      Assert.False(fTimed.Visible)
 
                      Dim fOut As New QuaneNex_OutputForm

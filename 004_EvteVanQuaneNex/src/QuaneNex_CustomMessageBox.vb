@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Message form with a heading, scrolling text and one to three buttons. Call InitializeVars before
-''' showing it, because Load reads the stored values once through ShowMessage.
+''' showing it, because Shown reads the stored values once through ShowMessage.
 ''' </summary>
 Public Class QuaneNex_CustomMessageBox
 
@@ -36,7 +36,10 @@ Public Class QuaneNex_CustomMessageBox
     End Sub '     Private Sub QuaneNex_CustomMessageBox_InitializeControls()
 
 
-    Private Sub QuaneNex_CustomMessageBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ''' <summary>
+    ''' Runs once the form is on screen, so a timed message is seen for its whole wait.
+    ''' </summary>
+    Private Sub QuaneNex_CustomMessageBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         AddHandler MsgYes.Click, AddressOf MsgYes_Click
         AddHandler MsgNo.Click, AddressOf MsgNo_Click
@@ -45,7 +48,7 @@ Public Class QuaneNex_CustomMessageBox
         blnInitialLoadComplete = True
         ShowMessage()
 
-    End Sub '     Private Sub QuaneNex_CustomMessageBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    End Sub '     Private Sub QuaneNex_CustomMessageBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
     '// Function To Initialize Public Variables Within Form
     Public Sub InitializeVars(Msg As String, _
