@@ -101,8 +101,8 @@ Public Class LibraryTests
         Assert.Equal("00005,00006" & vbCrLf & "00007,00008", oM.DoubleArrayListToDoubleRcNoText(al, al2))
 
         Dim str As String = "0120"
-        Assert.Equal(2S, oM.StripLeadingChar(str, "0"))
-        Assert.Equal("12", str)
+        Assert.Equal(1S, oM.StripLeadingChar(str, "0"))
+        Assert.Equal("120", str)
         str = """ab""c "
         Assert.True(oM.StripDblQuotesFromInsideString(str))
         Assert.Equal("ab c", str)

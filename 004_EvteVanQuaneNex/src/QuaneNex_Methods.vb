@@ -149,6 +149,7 @@ Public Class QuaneNex_Methods
 
         Catch ex As Exception
             Call oHcs.GetObj(enuObjectHandle.ohHelp).DisplayError(ex)
+            strRcNo = "" 'The value that failed is not converted again below.
 
         End Try
 
@@ -268,6 +269,7 @@ Public Class QuaneNex_Methods
 
         Catch ex As Exception
             Call oHcs.GetObj(enuObjectHandle.ohHelp).DisplayError(ex)
+            strRcNo = "" 'The value that failed is not converted again below.
 
         End Try
 
@@ -317,9 +319,9 @@ Public Class QuaneNex_Methods
     End Function
 
     ''' <summary>
-    ''' Every matching character is removed, wherever it sits in the string. For example ("0120",
-    ''' "0") leaves "12" and returns 2. A strCompChar longer than one character never matches, so
-    ''' the string is left unchanged.
+    ''' Only the matching characters before the first other character are removed. For example
+    ''' ("0120", "0") leaves "120" and returns 1. A strCompChar longer than one character never
+    ''' matches, so the string is left unchanged.
     ''' </summary>
     Public Function StripLeadingChar(ByRef strValue As String, ByVal strCompChar As String) As Short
 
@@ -333,7 +335,7 @@ Public Class QuaneNex_Methods
 
         For i16Ctr = 1 To strValue.Length
             strTestChar = strValue.Substring(i16Ctr - 1, 1)
-            If strTestChar <> strCompChar Then
+            If strTestChar <> strCompChar Or strCleanedValue.Length > 0 Then
                 strCleanedValue = strCleanedValue & strTestChar
             Else
                 i16Count = i16Count + 1 'Increment the counter
