@@ -139,6 +139,23 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub Insert_ThenCloseWithoutEdits_KeepsTheInsertedMessage()
+        RunOnSta(Sub()
+                     InNewFolder()
+                     WriteMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes, "A", "B")
+                     Dim b = ShowBrowser(enuMessageOfTheDaySelection.motdFamousQuotes, blnUpdateMode:=True)
+                     b.cmdFirst.PerformClick()
+                     b.chkInsertInsteadOfAdd.Checked = True
+                     Answer("Yes")
+                     b.cmdAdd.PerformClick()
+                     b.DialogResult = DialogResult.Cancel
+                     b.Close()
+
+                     Assert.Equal({"A:1:Msg1 Inserted", "A:2:A", "A:3:B"}, ReadMotdFile(enuMessageOfTheDaySelection.motdFamousQuotes))
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Options_ReligiousPreferenceDecidesTheChoices_AndOkValidates()
         RunOnSta(Sub()
                      InNewFolder()

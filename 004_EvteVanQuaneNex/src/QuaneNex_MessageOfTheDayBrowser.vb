@@ -1945,13 +1945,14 @@ Public Class QuaneNex_MessageOfTheDayBrowser
                         oMOTDFileIO.WriteMOTDRecord(lngR)
                     Next lngR
                     RestoreCopyValues()
-                    ' The inserted record takes position lngCurrentRcNo. Here it is only loaded
-                    ' into the snapshot and the screen. It reaches the file when SaveLastRecord
-                    ' next runs for this record, through navigation, Save or Ok.
+                    ' The inserted record takes position lngCurrentRcNo. It is written there now,
+                    ' so a close without further edits keeps it, and then loaded into the snapshot
+                    ' and the screen.
                     oMOTDFileIO.strDay = (lngCurrentRcNo - 1).ToString
                     If Not chkCopyInsteadOfAdd.Checked Then
                         oMOTDFileIO.strMessageText = ("Msg" & oMOTDFileIO.strDay & " Inserted")
                     End If
+                    oMOTDFileIO.WriteMOTDRecord(lngCurrentRcNo)
 
 
                     LoadOrigValues()
