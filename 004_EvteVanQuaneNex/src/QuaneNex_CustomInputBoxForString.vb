@@ -144,7 +144,7 @@ Public Class QuaneNex_CustomInputBoxForString
         blnIsNumericError = False
         blnIsUpperCaseError = False
 
-        If txtInputBox.Text.Length > 0 Then
+        If txtInputBox.Text.Trim.Length > 0 Then
             If blnNumericRequired Then
                 If IsNumeric(txtInputBox.Text) Then
                     'Good To Go

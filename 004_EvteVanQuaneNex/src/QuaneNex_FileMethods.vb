@@ -301,6 +301,8 @@ Public Class QuaneNex_FileMethods
         If x = 4 Then Return False ' System
         If x = 6 Then Return False ' Hidden, System
         If x = 22 Then Return False ' Hidden, System, Directory
+        If x = 34 Then Return False ' Hidden, Archive
+        If x = 36 Then Return False ' System, Archive
         If x = 39 Then Return False
         If x = 38 Then Return False
         If x = 9238 Then Return False
@@ -341,6 +343,7 @@ Public Class QuaneNex_FileMethods
             Else
                 strText = oRichTextBox.Text
             End If
+            oRichTextBox.Dispose()
         Else
             ' A missing file is reported only in verbose mode. A bad format is always
             ' reported. Both cases return "".
@@ -366,8 +369,9 @@ Public Class QuaneNex_FileMethods
         End If
 
         If blnFileExists Then
+            Dim myFileStream As System.IO.Stream = Nothing
             Try
-                Dim myFileStream As System.IO.Stream = System.IO.File.OpenRead(strFileSpec)
+                myFileStream = System.IO.File.OpenRead(strFileSpec)
                 Dim myStreamReader As New System.IO.StreamReader(myFileStream, System.Text.Encoding.ASCII)
                 myStreamReader.BaseStream.Seek(0, SeekOrigin.Begin)
                 myStreamReader.BaseStream.Position = 0
@@ -394,6 +398,7 @@ Public Class QuaneNex_FileMethods
                 myStreamReader.DiscardBufferedData()
                 myStreamReader.Close()
             Catch
+                If myFileStream IsNot Nothing Then myFileStream.Close()
                 strMessage = "Problem Reading " & strFileSpec
                 strMessageTitle = "Error"
                 oHcs.GetObj(EvteVanCS.enuObjectHandle.ohMsg).DisplayMessage(strMessage, strMessageTitle)

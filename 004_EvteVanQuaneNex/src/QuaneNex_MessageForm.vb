@@ -145,6 +145,7 @@ Public Class QuaneNex_MessageForm
                     If ts IsNot Nothing Then ts.Items(0).Visible = False
                     '
                     printPreviewDialog1.ShowDialog()
+                    printPreviewDialog1.Dispose()
                     Me.BringToFront()
                     '
                     printDialog.Document = pd
@@ -158,7 +159,7 @@ Public Class QuaneNex_MessageForm
                         pd.Print()
                     End If
 
-                    streamToPrint.Close()
+                    If streamToPrint IsNot Nothing Then streamToPrint.Close()
                 Else
                     printDialog.Document = pd
                     printDialog.PrinterSettings = pd.PrinterSettings
@@ -199,8 +200,8 @@ Public Class QuaneNex_MessageForm
         i16PageBeingPrinted = 1
         i16LineBeingPrinted = 0
 
-        ' A new bold 10-point font is made per run, and EndPrint drops it so the next run builds
-        ' it again.
+        ' A new bold 10-point font is made per run, and EndPrint disposes of it so the next run
+        ' builds it again.
         pd_printFont = New Font("Courier New", 10, FontStyle.Bold)
 
         ' A preview pass reads the stream to its end, so each run in preview mode rebuilds the
@@ -210,6 +211,8 @@ Public Class QuaneNex_MessageForm
                 bytes = System.Text.Encoding.ASCII.GetBytes(Me.txtMessage.Text)
                 Dim ioStream As MemoryStream = New MemoryStream(bytes)
                 streamToPrint = New StreamReader(ioStream)
+            Else
+                streamToPrint = New StreamReader(New MemoryStream()) ' no text: the title alone
             End If
         End If
 
@@ -247,6 +250,7 @@ Public Class QuaneNex_MessageForm
     End Sub
 
     Private Sub pd_EndPrint(ByVal sender As Object, ByVal ev As PrintEventArgs)
+        pd_printFont.Dispose()
         pd_printFont = Nothing
     End Sub
     '*********************************************************

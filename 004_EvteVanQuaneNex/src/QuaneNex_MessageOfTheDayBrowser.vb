@@ -2595,9 +2595,10 @@ Public Class QuaneNex_MessageOfTheDayBrowser
                         strGrabLineFromMultiLineString = strLine
                         strC = strC.Substring(i16Sp + 1, strC.Length - (i16Sp + 1))
                     Else
-                        If strTemp.Length > i16LineLength Then
+                        ' A word too long for any line is a line of its own; the text after it stays.
+                        If strTemp.Length > i16LineLength And strGrabLineFromMultiLineString.Length = 0 Then
                             strGrabLineFromMultiLineString = strTemp
-                            strC = ""
+                            strC = strC.Substring(i16Sp + 1, strC.Length - (i16Sp + 1))
                         End If
                         Exit Do
                     End If
@@ -2648,6 +2649,7 @@ Public Class QuaneNex_MessageOfTheDayBrowser
             frmPrint.ShowDialog()
         End If
 
+        frmPrint.Dispose()
         frmPrint = Nothing
 
     End Sub
@@ -2660,8 +2662,9 @@ Public Class QuaneNex_MessageOfTheDayBrowser
             ' Standalone only. blnAboutClicked is the only sign that About, not Ok, closed the
             ' form.
             blnAboutClicked = True
-            Me.Close()
+            ' The result is set first, so OnClosing sees OK and saves the record on screen.
             Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.Close()
         End If
     End Sub
 

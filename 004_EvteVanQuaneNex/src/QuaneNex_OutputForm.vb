@@ -110,6 +110,7 @@ Public Class QuaneNex_OutputForm
     End Sub
 
     Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
+        MyBase.OnClosing(e)
 
         If DialogResult = System.Windows.Forms.DialogResult.OK Then
 

@@ -53,6 +53,7 @@ Public Class QuaneNex_PrintingMethods
             Call oHcs.GetObj(enuObjectHandle.ohHelp).DisplayError(ex)
 
         End Try
+        objBoldFont.Dispose()
 
     End Function
 
