@@ -51,6 +51,7 @@ namespace EvteVan.EvteVanRS
 			rsxw.AddResource("Fw_Icon", objImage);
 			rsxw.Generate();
 			rsxw.Close();
+			objImage.Dispose();
 		}
 		#endregion
 		#region Write Icons To Res
@@ -60,15 +61,19 @@ namespace EvteVan.EvteVanRS
 
 			System.Drawing.Icon objImage = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw.ico");
 			rsxw.AddResource("Fw_Icon", objImage);
+			objImage.Dispose();
 
 			objImage = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw_Male.ico");
 			rsxw.AddResource("Fw_Male", objImage);
+			objImage.Dispose();
 
 			objImage = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw_Female.ico");
 			rsxw.AddResource("Fw_Female", objImage);
+			objImage.Dispose();
 
 			objImage = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw_MOTD.ico");
 			rsxw.AddResource("Fw_MOTD", objImage);
+			objImage.Dispose();
 
 			rsxw.Generate();
 			rsxw.Close();
