@@ -345,7 +345,6 @@ Public Module modQuaneNex_Shared_Main
                 strBuf = strMsgLines(i16F).ToString.Trim
                 frmMessage.DisplayNextLine(strBuf)
             Next i16F
-            Application.DoEvents() ' let the form paint its lines before the pause
 
             ' pause for seconds
             dtStart = Now
