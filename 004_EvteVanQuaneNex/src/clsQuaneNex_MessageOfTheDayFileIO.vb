@@ -405,8 +405,9 @@ Public Class clsQuaneNex_MessageOfTheDayFileIO
     End Function
 
     ''' <summary>
-    ''' Each byte becomes the character that Asc gave that code when it was written. Trim removes the space padding written by
-    ''' StringToBytes, so leading and trailing spaces in a stored value are not preserved.
+    ''' Each byte becomes the character that Asc gave that code when it was written. Trim removes
+    ''' the space padding written by StringToBytes, so leading and trailing spaces in a stored value
+    ''' are not preserved.
     ''' </summary>
     Private Function BytesToString(ByVal abyt() As Byte, ByVal i16StartPos As Short, ByVal i16EndPos As Short) As String
         Dim strValue As String
