@@ -18,9 +18,7 @@ namespace EvteVan.EvteVanRS
 		public string EvteVanGetStringFromRes(string strName)
 		{
 			ResourceManager oRM = new ResourceManager("EvteVan.EvteVanRS_Strings", Assembly.GetExecutingAssembly());
-			string strValue;
-			strValue = oRM.GetString(strName);
-			return strValue;
+			return oRM.GetString(strName);
 		}
 		#endregion
 		#region GetBitmapFromRes
@@ -28,8 +26,7 @@ namespace EvteVan.EvteVanRS
 		{
 			ResourceManager oRM = new ResourceManager("EvteVan.EvteVanRS_Bitmaps", Assembly.GetExecutingAssembly());
 			System.Globalization.CultureInfo oCI = Thread.CurrentThread.CurrentUICulture;
-			System.Drawing.Bitmap objBitmap = (System.Drawing.Bitmap)(oRM.GetObject(strName, oCI));
-			return objBitmap;
+			return (System.Drawing.Bitmap)oRM.GetObject(strName, oCI);
 		}
 		#endregion
 		#region GetIconFromRes
@@ -37,8 +34,7 @@ namespace EvteVan.EvteVanRS
 		{
 			ResourceManager oRM = new ResourceManager("EvteVan.EvteVanRS_Icons", Assembly.GetExecutingAssembly());
 			System.Globalization.CultureInfo oCI = Thread.CurrentThread.CurrentUICulture;
-			System.Drawing.Icon objIcon = (System.Drawing.Icon)(oRM.GetObject(strName, oCI));
-			return objIcon;
+			return (System.Drawing.Icon)oRM.GetObject(strName, oCI);
 		}
 		#endregion
 
@@ -59,21 +55,21 @@ namespace EvteVan.EvteVanRS
 		{
 			System.Resources.ResXResourceWriter rsxw = new System.Resources.ResXResourceWriter("F:\\DEV\\dotNet\\Components\\InHouse\\DLLs\\EvteVanRS\\EvteVanRS_Icons.resx");
 
-			System.Drawing.Icon objImage = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw.ico");
-			rsxw.AddResource("Fw_Icon", objImage);
-			objImage.Dispose();
+			System.Drawing.Icon objIcon = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw.ico");
+			rsxw.AddResource("Fw_Icon", objIcon);
+			objIcon.Dispose();
 
-			objImage = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw_Male.ico");
-			rsxw.AddResource("Fw_Male", objImage);
-			objImage.Dispose();
+			objIcon = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw_Male.ico");
+			rsxw.AddResource("Fw_Male", objIcon);
+			objIcon.Dispose();
 
-			objImage = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw_Female.ico");
-			rsxw.AddResource("Fw_Female", objImage);
-			objImage.Dispose();
+			objIcon = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw_Female.ico");
+			rsxw.AddResource("Fw_Female", objIcon);
+			objIcon.Dispose();
 
-			objImage = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw_MOTD.ico");
-			rsxw.AddResource("Fw_MOTD", objImage);
-			objImage.Dispose();
+			objIcon = new System.Drawing.Icon("F:\\DEV\\dotNet\\Images\\Fw\\Fw_MOTD.ico");
+			rsxw.AddResource("Fw_MOTD", objIcon);
+			objIcon.Dispose();
 
 			rsxw.Generate();
 			rsxw.Close();
