@@ -3,8 +3,8 @@ Public Class frmFwMOTD_SplashClassic
     Public fB As EvteVan.QuaneNex.QuaneNex_MessageOfTheDayBrowser
     Public i16SplashTime As Integer = ci16FwMOTD_SplashTime
     Public dblOpacityDec As Double
-    Private intCurrentTime As Date
-    Private intStopTime As Date
+    Private datCurrentTime As Date
+    Private datStopTime As Date
     Private blnInitComplete As Boolean
     Public blnLaunchedFromAbout As Boolean = False
 
@@ -21,8 +21,8 @@ Public Class frmFwMOTD_SplashClassic
         ' e.g. 0.95 / 5 / 16 ≈ 0.0119 per tick.
         dblOpacityDec = Me.Opacity / i16SplashTime / 16
 
-        intCurrentTime = Now()
-        intStopTime = intCurrentTime.AddSeconds(i16SplashTime)
+        datCurrentTime = Now()
+        datStopTime = datCurrentTime.AddSeconds(i16SplashTime)
         blnInitComplete = False
 
     End Sub
@@ -50,9 +50,9 @@ Public Class frmFwMOTD_SplashClassic
     End Sub
 
     Private Sub tmrFwMOTD_SplashTimer_Tick(sender As Object, e As EventArgs) Handles tmrFwMOTD_SplashTimer.Tick
-        intCurrentTime = Now()
+        datCurrentTime = Now()
 
-        If (intCurrentTime >= intStopTime) Then
+        If (datCurrentTime >= datStopTime) Then
             tmrFwMOTD_SplashTimer.Enabled = False
             Me.Hide()
 

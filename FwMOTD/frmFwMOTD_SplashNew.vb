@@ -8,8 +8,8 @@ Public NotInheritable Class frmFwMOTD_SplashNew
 
     Public i16SplashTime As Integer
     Public dblOpacityDec As Double
-    Dim intCurrentTime As Date
-    Dim intStopTime As Date
+    Dim datCurrentTime As Date
+    Dim datStopTime As Date
     Dim blnInitComplete As Boolean
     Public fB As EvteVan.QuaneNex.QuaneNex_MessageOfTheDayBrowser
     Public blnLaunchedFromAbout As Boolean = False
@@ -23,8 +23,8 @@ Public NotInheritable Class frmFwMOTD_SplashNew
         ' 0.011875 per tick, reaching about zero after 80 ticks. i16SplashTime must be set before
         ' this call.
         dblOpacityDec = Me.Opacity / i16SplashTime / 16
-        intCurrentTime = Microsoft.VisualBasic.Now()
-        intStopTime = intCurrentTime.AddSeconds(i16SplashTime)
+        datCurrentTime = Microsoft.VisualBasic.Now()
+        datStopTime = datCurrentTime.AddSeconds(i16SplashTime)
         blnInitComplete = False
         ''''''''''''''''''''''''''''''''''''''''''''''''''
     End Sub
@@ -57,11 +57,11 @@ Public NotInheritable Class frmFwMOTD_SplashNew
         Dim PanelDetails As New TableLayoutPanel
 
         'Set Up the panel
-        PanelDetails.Top = MainLayoutPanel.Top + CInt(5)
-        PanelDetails.Left = MainLayoutPanel.Left + CInt(5)
+        PanelDetails.Top = MainLayoutPanel.Top + 5
+        PanelDetails.Left = MainLayoutPanel.Left + 5
         ' With the 496 wide panel this gives 238.
         PanelDetails.Width = CInt(MainLayoutPanel.Width / 2 - 10)
-        PanelDetails.Height = MainLayoutPanel.Height - CInt(10)
+        PanelDetails.Height = MainLayoutPanel.Height - 10
 
         'Set Up the image
         newPic.Width = PanelDetails.Width
@@ -79,10 +79,10 @@ Public NotInheritable Class frmFwMOTD_SplashNew
 
     Private Sub tmrFwMOTD_SplashTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         'This timmer causes the screen to disapear little by little.
-        intCurrentTime = Microsoft.VisualBasic.Now()
+        datCurrentTime = Microsoft.VisualBasic.Now()
         ' The stop is by clock time, not by opacity, so the window hides on time even when ticks
         ' run late.
-        If intCurrentTime >= intStopTime Then        'this compares the current time to the stop time and then once the stoptime has been reached, it hides this window
+        If datCurrentTime >= datStopTime Then        'this compares the current time to the stop time and then once the stoptime has been reached, it hides this window
             Timer1.Enabled = False
             Me.Hide()     'hide this window
             If blnLaunchedFromAbout Then
