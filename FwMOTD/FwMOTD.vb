@@ -62,7 +62,7 @@ Module FwMOTD
 
         Dim blnAllowSplash As Boolean = True
 
-        Dim fAbout2 As New frmFwMOTD_About
+        Dim fAbout As New frmFwMOTD_About
 
         Dim blnExitApplication As Boolean = False
 
@@ -210,16 +210,16 @@ Module FwMOTD
                 blnAllowSplash = False
                 ' About opens after the browser has closed, and the loop then reopens the browser.
                 If blnShowAbout Then
-                    fAbout2.TopMost = True
-                    fAbout2.ShowDialog()
+                    fAbout.TopMost = True
+                    fAbout.ShowDialog()
                     blnShowAbout = False
                 End If
             Loop
 
         End If
 
-        fAbout2.Dispose()
-        fAbout2 = Nothing
+        fAbout.Dispose()
+        fAbout = Nothing
 
         If Not (fMOTDBrowser Is Nothing) Then
             fMOTDBrowser.Dispose()
@@ -375,18 +375,18 @@ Module FwMOTD
 
         ' The base name must match the embedded resource name. A missing entry makes GetObject
         ' return Nothing, and this function then returns Nothing.
-        Dim fResourceManager As New System.Resources.ResourceManager("FwMOTD.FwMOTD_Bitmaps", System.Reflection.Assembly.GetExecutingAssembly())
+        Dim oResourceManager As New System.Resources.ResourceManager("FwMOTD.FwMOTD_Bitmaps", System.Reflection.Assembly.GetExecutingAssembly())
         ' Lookup falls back to the neutral resources when the UI culture has no specific entry.
-        Dim fCultureInfo As System.Globalization.CultureInfo = Thread.CurrentThread.CurrentUICulture
-        FwMOTDGetBitmapFromRes = CType(fResourceManager.GetObject(strName, fCultureInfo), Bitmap)
+        Dim oCultureInfo As System.Globalization.CultureInfo = Thread.CurrentThread.CurrentUICulture
+        FwMOTDGetBitmapFromRes = CType(oResourceManager.GetObject(strName, oCultureInfo), Bitmap)
 
     End Function
 
     Public Function FwMOTDGetIconFromRes(strName As String) As Icon
 
-        Dim fResourceManager As New System.Resources.ResourceManager("FwMOTD.FwMOTD_Icons", System.Reflection.Assembly.GetExecutingAssembly())
-        Dim fCultureInfo As System.Globalization.CultureInfo = Thread.CurrentThread.CurrentUICulture
-        FwMOTDGetIconFromRes = CType(fResourceManager.GetObject(strName, fCultureInfo), Icon)
+        Dim oResourceManager As New System.Resources.ResourceManager("FwMOTD.FwMOTD_Icons", System.Reflection.Assembly.GetExecutingAssembly())
+        Dim oCultureInfo As System.Globalization.CultureInfo = Thread.CurrentThread.CurrentUICulture
+        FwMOTDGetIconFromRes = CType(oResourceManager.GetObject(strName, oCultureInfo), Icon)
 
     End Function
 
