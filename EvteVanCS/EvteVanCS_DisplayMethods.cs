@@ -107,8 +107,6 @@ namespace EvteVan.EvteVanCS
         {
             string strErrMsg = e.Message;
             string strErrStack = e.StackTrace;
-            string strHelpLink = e.Source;
-            string strError = e.ToString();
 
             StringBuilder sbMsg = new StringBuilder("");
 
