@@ -23,9 +23,9 @@ Public Class QuaneNex_PrintingMethods
         Dim r16DocYPos As Single = 0
         Dim r16DocXPos As Single
         Dim r16DocYBase As Single
-        Dim objBoldFont As New System.Drawing.Font(mavrP_oPrintFont, FontStyle.Bold)
+        Dim objBoldFont As New System.Drawing.Font(mvarP_oPrintFont, FontStyle.Bold)
         Dim objPrintFont As System.Drawing.Font
-        objPrintFont = mavrP_oPrintFont
+        objPrintFont = mvarP_oPrintFont
 
         'Initialize success to true.
         PrintPageTitle = True
@@ -76,8 +76,8 @@ Public Class QuaneNex_PrintingMethods
         Try
             For i16Ctr = 1 To strHeaderLines.Length - 1
                 ' Calculate the DocYPos in pixels
-                r16DocYPos = r16DocYBase + i16LineCount * mavrP_oPrintFont.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString(strHeaderLines(i16Ctr), mavrP_oPrintFont, _
+                r16DocYPos = r16DocYBase + i16LineCount * mvarP_oPrintFont.GetHeight(ev.Graphics)
+                ev.Graphics.DrawString(strHeaderLines(i16Ctr), mvarP_oPrintFont, _
                     System.Drawing.Brushes.Black, r16DocXPos, r16DocYPos, _
                     New System.Drawing.StringFormat)
                 i16LineCount = i16LineCount + 1
@@ -141,8 +141,8 @@ Public Class QuaneNex_PrintingMethods
         Try
             For i16Ctr = 1 To strFooterLines.Length - 1
                 ' Calculate the DocYPos in pixels
-                r16DocYPos = r16DocYBase + i16LineCount * mavrP_oPrintFont.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString(strFooterLines(i16Ctr), mavrP_oPrintFont, _
+                r16DocYPos = r16DocYBase + i16LineCount * mvarP_oPrintFont.GetHeight(ev.Graphics)
+                ev.Graphics.DrawString(strFooterLines(i16Ctr), mvarP_oPrintFont, _
                     System.Drawing.Brushes.Black, r16DocXPos, r16DocYPos, _
                     New System.Drawing.StringFormat)
                 i16LineCount = i16LineCount + 1
@@ -180,13 +180,13 @@ Public Class QuaneNex_PrintingMethods
     End Property
 
 
-    Private mavrP_oPrintFont As System.Drawing.Font
+    Private mvarP_oPrintFont As System.Drawing.Font
     Public Property P_oPrintFont() As System.Drawing.Font
         Get
-            P_oPrintFont = mavrP_oPrintFont
+            P_oPrintFont = mvarP_oPrintFont
         End Get
         Set(ByVal Value As System.Drawing.Font)
-            mavrP_oPrintFont = Value
+            mvarP_oPrintFont = Value
         End Set
     End Property
 End Class
