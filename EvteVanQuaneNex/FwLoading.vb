@@ -1,6 +1,7 @@
 #Region "Compare, Compile and assignment options"
 Option Explicit On
 Option Strict On
+#End Region
 Public Class FwLoading
     Public strText As String = "Software is Loading . . ."
     Public Sub New()
@@ -25,4 +26,3 @@ Public Class FwLoading
 
 
 End Class
-#End Region
