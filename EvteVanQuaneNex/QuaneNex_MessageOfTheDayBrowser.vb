@@ -328,9 +328,6 @@ Public Class QuaneNex_MessageOfTheDayBrowser
         '*  hide certain memo fields from showing inside their respective text boxes
         '*
         '*++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-        Dim eI As Short
-
-        eI = 0
         cmdAdd.Visible = False
         chkTest.Visible = False
         ' Default message bounds from the designer layout: top 152 and bottom 152 + 414 = 566.

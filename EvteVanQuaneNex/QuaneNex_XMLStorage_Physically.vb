@@ -247,7 +247,7 @@ Partial Public Class QuaneNex_XMLStorage
             ' throws from XmlConvert to the caller.
             Select Case strType
                 Case "System.String"
-                    Return CType(strValue, String)
+                    Return strValue
 
                 Case "System.Int32"
                     Return XmlConvert.ToInt32(strValue)
