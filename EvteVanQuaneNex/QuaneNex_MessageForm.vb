@@ -204,16 +204,14 @@ Public Class QuaneNex_MessageForm
         ' builds it again.
         pd_printFont = New Font("Courier New", 10, FontStyle.Bold)
 
-        ' A preview pass reads the stream to its end, so each run in preview mode rebuilds the
-        ' reader to start again at the first line.
-        If mvarP_printPrevMode Then
-            If Me.txtMessage.Text.Length > 0 Then
-                bytes = System.Text.Encoding.ASCII.GetBytes(Me.txtMessage.Text)
-                Dim ioStream As MemoryStream = New MemoryStream(bytes)
-                streamToPrint = New StreamReader(ioStream)
-            Else
-                streamToPrint = New StreamReader(New MemoryStream()) ' no text: the title alone
-            End If
+        ' A run reads the stream to its end, so every run, preview or printer, rebuilds the reader
+        ' to start again at the first line.
+        If Me.txtMessage.Text.Length > 0 Then
+            bytes = System.Text.Encoding.ASCII.GetBytes(Me.txtMessage.Text)
+            Dim ioStream As MemoryStream = New MemoryStream(bytes)
+            streamToPrint = New StreamReader(ioStream)
+        Else
+            streamToPrint = New StreamReader(New MemoryStream()) ' no text: the title alone
         End If
 
     End Sub
@@ -228,11 +226,6 @@ Public Class QuaneNex_MessageForm
         Dim r16LineHeight As Single = pd_printFont.GetHeight(ev.Graphics)
         Dim i16LinesPerPage As Short = CShort(Int(ev.MarginBounds.Height / r16LineHeight)) - (strFooterLines.Length - 1)
         Dim strLine As String
-
-        ' A direct print has no reader from BeginPrint, so its first page starts one.
-        If i16PageBeingPrinted = 1 AndAlso Not mvarP_printPrevMode Then
-            streamToPrint = New StreamReader(New MemoryStream(System.Text.Encoding.ASCII.GetBytes(Me.txtMessage.Text)))
-        End If
 
         oHvb.GetObj(enuObjectHandle.ohPrintingMethods).P_oPrintFont = pd_printFont
         oHvb.GetObj(enuObjectHandle.ohPrintingMethods).PrintPageTitle(strTitleLines, i16LineCount, ev, True)
