@@ -128,6 +128,8 @@ Public Class QuaneNex_MessageForm
                         streamToPrint = New StreamReader(ioStream)
                     End If
                     '
+                    ' Mono's preview leaves its own controller on pd: it is put back once the preview closes.
+                    Dim printController As PrintController = pd.PrintController
                     Dim printPreviewDialog1 As New PrintPreviewDialog()
                     printPreviewDialog1.Document = pd
                     ' Sending this top-most form back lets the maximized preview appear above it.
@@ -146,6 +148,7 @@ Public Class QuaneNex_MessageForm
                     '
                     printPreviewDialog1.ShowDialog()
                     printPreviewDialog1.Dispose()
+                    pd.PrintController = printController
                     Me.BringToFront()
                     '
                     printDialog.Document = pd

@@ -71,21 +71,44 @@ Public Class PrintTests
                  End Sub)
     End Sub
 
+    ''' <summary>Runs print, then waits up to 30 seconds for the PDF printer to write a new file to ~/PDF.</summary>
+    Private Shared Function PrintsAPdf(print As Action) As Boolean
+        Dim dir As New DirectoryInfo(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"))
+        Dim i16Before As Integer = If(dir.Exists, dir.GetFiles("*.pdf").Length, 0)
+        print()
+        Dim dtEnd = Now.AddSeconds(30)
+        Do Until (dir.Exists AndAlso dir.GetFiles("*.pdf").Length > i16Before) OrElse Now > dtEnd
+            Threading.Thread.Sleep(200)
+            dir.Refresh()
+        Loop
+        Return dir.Exists AndAlso dir.GetFiles("*.pdf").Length > i16Before
+    End Function
+
     <Fact>
     Public Sub PrintButton_PrintsTheMessageToThePrinter()
         RunOnSta(Sub()
-                     Dim dir As New DirectoryInfo(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"))
-                     Dim i16Before As Integer = If(dir.Exists, dir.GetFiles("*.pdf").Length, 0)
-                     Dim m = NewMessageForm(100)
-                     AnswerPrintDialog(True)
-                     m.cmdPrint.PerformClick()
-                     m.Close()
-                     Dim dtEnd = Now.AddSeconds(30)
-                     Do Until (dir.Exists AndAlso dir.GetFiles("*.pdf").Length > i16Before) OrElse Now > dtEnd
-                         Threading.Thread.Sleep(200)
-                         dir.Refresh()
-                     Loop
-                     Assert.True(dir.GetFiles("*.pdf").Length > i16Before)
+                     Assert.True(PrintsAPdf(Sub()
+                                                Dim m = NewMessageForm(100)
+                                                AnswerPrintDialog(True)
+                                                m.cmdPrint.PerformClick()
+                                                m.Close()
+                                            End Sub))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintAfterPreview_SendsTheMessageToThePrinter()
+        RunOnSta(Sub()
+                     Assert.True(PrintsAPdf(Sub()
+                                                Dim m = NewMessageForm(10)
+                                                WhenShown(Of PrintPreviewDialog)(Sub(d)
+                                                                                     d.PrintPreviewControl.Refresh()
+                                                                                     AnswerPrintDialog(True)
+                                                                                     d.Close()
+                                                                                 End Sub)
+                                                m.cmdPreview.PerformClick()
+                                                m.Close()
+                                            End Sub))
                  End Sub)
     End Sub
 
