@@ -102,6 +102,7 @@ Public Class PrintTests
                      Assert.True(PrintsAPdf(Sub()
                                                 Dim m = NewMessageForm(10)
                                                 WhenShown(Of PrintPreviewDialog)(Sub(d)
+                                                                                     ' Drawn, the preview has put its own controller on the document.
                                                                                      d.PrintPreviewControl.Refresh()
                                                                                      AnswerPrintDialog(True)
                                                                                      d.Close()
